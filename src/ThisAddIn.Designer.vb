@@ -1,0 +1,3 @@
+Partial Class ThisAddIn
+
+End Class
