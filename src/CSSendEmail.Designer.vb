@@ -337,12 +337,3 @@ Partial Class CSSendEmail
     Friend WithEvents btn_OpenSite2 As Microsoft.Office.Tools.Ribbon.RibbonButton
 End Class
 
-Partial Class ThisRibbonCollection
-
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Friend ReadOnly Property CSSendEmail() As CSSendEmail
-        Get
-            Return Me.GetRibbon(Of CSSendEmail)()
-        End Get
-    End Property
-End Class

@@ -105,6 +105,7 @@ Public Class CSSendEmail
 
             Me.btnPublish.Visible = True
 
+            Me.btn_SendText.Visible = True
             btn_TabMailSendText.Visible = True
 
             Me.bntContactLookup.Visible = True
@@ -1191,13 +1192,13 @@ Public Class CSSendEmail
     Private Sub btnSettings_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles btnSettings.Click
         ShowSettings()
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles btnPublish1.Click
         ShowPublish()
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button3.Click
         ShowPublish()
     End Sub
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles btnPublish.Click
         ShowPublish()
     End Sub
     Public Sub ShowPublish()
@@ -1473,7 +1474,7 @@ Public Class CSSendEmail
                 Dim bFromEmail As String
                 bFromEmail = olMail.SenderEmailAddress
 
-                Dim cRibbon As New OutlookFunction
+                Dim cRibbon As New CSSendEmail
 
                 Dim bExchange As Boolean = False
                 bExchange = False
@@ -1753,7 +1754,7 @@ Public Class CSSendEmail
                         ' URL. The Inspector path and the selection path test different host
                         ' lists. With several sites, Order_Submit is always used.
                         If WebSiteURL.ToLower.Contains("lormevik") Or WebSiteURL.ToLower.Contains("localhost") Then
-                            Dim frmOrder As New OrderSubmit()
+                            Dim frmOrder As New Order_Submit()
                             frmOrder.CurMail = EmailItem
                             frmOrder.Show()
                         Else
@@ -1786,7 +1787,7 @@ Public Class CSSendEmail
                 If TypeOf SelectedItem Is Outlook.MailItem Then
                     If SiteCount = 1 Then
                         If WebSiteURL.ToLower.Contains("lormevik") Or WebSiteURL.ToLower.Contains("mmgtest.mivenix.com") Or WebSiteURL.ToLower.Contains("localhost") Then
-                            Dim frmOrder As New OrderSubmit()
+                            Dim frmOrder As New Order_Submit()
                             Dim EmailItem As Outlook.MailItem = TryCast(SelectedItem, Outlook.MailItem)
                             frmOrder.CurMail = EmailItem
                             frmOrder.Show()
@@ -1823,7 +1824,7 @@ Public Class CSSendEmail
             '
         End Try
     End Sub
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles btnOrder3.Click
         ShowOrder()
     End Sub
 
@@ -1833,7 +1834,7 @@ Public Class CSSendEmail
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ShowOrder()
     End Sub
-    Private Sub btnSendOrder2_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub btnSendOrder2_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles btnOrder2.Click
         ShowOrder()
     End Sub
 

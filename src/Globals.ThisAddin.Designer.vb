@@ -9,6 +9,8 @@ Partial Class Globals
 
     Private Shared _factory As Microsoft.Office.Tools.Outlook.Factory
 
+    Private Shared _ThisAddIn As ThisAddIn
+
     Friend Shared Property ThisAddIn() As ThisAddIn
         Get
             Return _ThisAddIn

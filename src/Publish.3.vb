@@ -211,7 +211,7 @@ Partial Public Class Publish
                     End If
                 Catch ex As Exception
                 End Try
-                Dim outlookFunc As New OutlookFunction
+                Dim outlookFunc As New CSSendEmail
                 Dim RecipientFound As Boolean
                 RecipientFound = False
 

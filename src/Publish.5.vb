@@ -16,7 +16,7 @@ Partial Public Class Publish
     ''' Publishes each checked row of tbAttachements, where Attachement_id -1 is the email saved as
     ''' a document. It then logs each checked email row, tags the message and clears temp files.
     ''' </summary>
-    Public Sub m()
+    Public Sub PublishClosingInformation()
         ' Both buttons stay disabled for the rest of the run. Only the PDF-conversion failure path
         ' re-enables them before leaving.
         btnConfirmPublish.Enabled = False

@@ -1,0 +1,70 @@
+Imports System.Reflection
+Imports Microsoft.Office.Tools.Outlook
+Imports Microsoft.Office.Tools.Ribbon
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The add-in started once for all tests, as the host starts it (Globals.ThisAddIn can be set
+''' only once), with a mailbox in a temporary folder, and helpers that play the user at dialogs.
+''' </summary>
+Friend Module TestHost
+    Public ReadOnly Mailbox As String = Path.Combine(Path.GetTempPath(), "addin-tests-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly App As New Microsoft.Office.Interop.Outlook.Application With {.SentFolder = Path.Combine(Mailbox, "Sent")}
+    Private _addin As OutlookAddInBase
+
+    Public ReadOnly Property AddIn As OutlookAddIn2.ThisAddIn
+        Get
+            If _addin Is Nothing Then
+                Directory.CreateDirectory(Mailbox)
+                _addin = OutlookAddInBase.LoadAddIn(GetType(OutlookAddIn2.ThisAddIn).Assembly, App)
+            End If
+            Return CType(_addin, OutlookAddIn2.ThisAddIn)
+        End Get
+    End Property
+
+    ''' <summary>Opens a window on the mail as the host does: the window's ribbon is made and loaded.</summary>
+    Public Function OpenInspector(mail As MailItem, ribbonId As String) As OutlookAddIn2.CSSendEmail
+        Dim unused = AddIn
+        Dim insp As New Inspector With {.CurrentItem = mail}
+        App.CurrentWindow = insp
+        Dim ribbon = AddIn.CreateRibbons(insp, ribbonId).OfType(Of OutlookAddIn2.CSSendEmail)().Single()
+        ribbon.RaiseLoad()
+        Return ribbon
+    End Function
+
+    Public Function OpenExplorer(ParamArray selected As MailItem()) As OutlookAddIn2.CSSendEmail
+        Dim unused = AddIn
+        Dim exp As New Explorer
+        exp.Selection.Items.AddRange(selected)
+        App.MainExplorer = exp
+        App.CurrentWindow = exp
+        Dim ribbon = AddIn.CreateRibbons(exp, "Microsoft.Outlook.Explorer").OfType(Of OutlookAddIn2.CSSendEmail)().Single()
+        ribbon.RaiseLoad()
+        Return ribbon
+    End Function
+
+    ''' <summary>A new mail in a compose window.</summary>
+    Public Function NewMail() As MailItem
+        Return New MailItem(App) With {.SenderEmailAddress = "agent@titleco.example", .SenderName = "Agent"}
+    End Function
+
+    ''' <summary>Runs act on the first shown form of type T while the caller waits in a dialog.</summary>
+    Public Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                Dim f = System.Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                If f IsNot Nothing Then
+                    timer.Stop()
+                    timer.Dispose()
+                    act(f)
+                End If
+            End Sub
+        timer.Start()
+    End Sub
+
+    Public Function Settings() As OutlookAddIn2.My.MySettings
+        Return OutlookAddIn2.My.MySettings.Default
+    End Function
+End Module
