@@ -1,5 +1,6 @@
 Imports Microsoft.Office.Tools.Ribbon
 
+<Collection("AddIn")>
 Public Class AddInStartTests
 
     <Fact>

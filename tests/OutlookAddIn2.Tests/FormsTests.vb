@@ -1,3 +1,4 @@
+<Collection("AddIn")>
 Public Class FormsTests
 
     <Fact>
