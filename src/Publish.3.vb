@@ -436,6 +436,9 @@ Partial Public Class Publish
                     Else
                         DG_Attachements.Visible = False
                         bntUncheckAll.Visible = False
+                        ' Mono binds a grid's rows, and selects the first, only once its handle
+                        ' exists, so the hidden grid gets its handle here.
+                        If DG_Attachements.Handle = IntPtr.Zero Then Exit Try
                     End If
                 Catch ex As Exception
 

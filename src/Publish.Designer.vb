@@ -200,6 +200,7 @@ Partial Class Publish
         '
         'DataGridView3
         '
+        Me.DataGridView3.AllowUserToAddRows = False
         Me.DataGridView3.AutoGenerateColumns = False
         Me.DataGridView3.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.AttachementidDataGridViewTextBoxColumn, Me.UserEditedData, Me.PublishAttachementDataGridViewCheckBoxColumn1, Me.DocumentTemplateDataGridViewTextBoxColumn, Me.DocumentNameDataGridViewTextBoxColumn, Me.IsSecureDataGridViewTextBoxColumn1, Me.DocAccessDataGridViewTextBoxColumn, Me.DocNotifyDataGridViewTextBoxColumn1, Me.ConvertPDFDataGridViewCheckBoxColumn1, Me.CompleteTaskDataGridViewTextBoxColumn2, Me.DocNotesDataGridViewTextBoxColumn, Me.AttachementNameDataGridViewTextBoxColumn1, Me.DisplayNameDataGridViewTextBoxColumn, Me.FileNameDataGridViewTextBoxColumn, Me.SizeDataGridViewTextBoxColumn, Me.TypeDataGridViewTextBoxColumn})

@@ -186,6 +186,10 @@ Partial Public Class Publish
         If Not My.Settings.UserName Is Nothing Then
             Username = My.Settings.UserName
             Password = My.Settings.Password
+            If My.Settings.passencrypted Then
+                Dim decr As New CS_Encryption
+                Password = decr.CSDecrypt(Password)
+            End If
             WSUrl = My.Settings.WebsiteURL
         End If
         If SetWebsite.Length > 0 Then

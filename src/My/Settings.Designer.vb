@@ -17,6 +17,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        'Mono's settings store writes each setting not assigned in this run as empty; assigning
+        'each to itself before the save keeps its value.
+        Private Sub MySettings_SettingsSaving(sender As Object, e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            If Global.System.Type.GetType("Mono.Runtime") Is Nothing Then Return
+            For Each p As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(p.Name) = Me(p.Name)
+            Next
+        End Sub
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

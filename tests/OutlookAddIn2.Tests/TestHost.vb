@@ -49,6 +49,32 @@ Friend Module TestHost
         Return New MailItem(App) With {.SenderEmailAddress = "agent@titleco.example", .SenderName = "Agent"}
     End Function
 
+    ''' <summary>A received mail kept in the Inbox, with files attached (name, text).</summary>
+    Public Function ReceivedMail(subject As String, ParamArray files As String()) As MailItem
+        Dim inbox = Path.Combine(Mailbox, "Inbox")
+        Directory.CreateDirectory(inbox)
+        Dim mail As New MailItem(App) With {.Subject = subject, .SenderEmailAddress = "carol.lee@bank.example", .SenderName = "Carol Lee",
+                                             .HTMLBody = "<html><body><p>Documents for 12 Oak St.</p></body></html>", .FilePath = Path.Combine(inbox, Guid.NewGuid().ToString("N") & ".eml")}
+        mail.Recipients.Add("jsmith@titleco.example")
+        For i = 0 To files.Length - 1 Step 2
+            Dim file = Path.Combine(Mailbox, files(i))
+            System.IO.File.WriteAllText(file, files(i + 1))
+            mail.Attachments.Add(file)
+        Next
+        mail.Save()
+        Return mail
+    End Function
+
+    ''' <summary>What failed in the last WhenShown action, if anything.</summary>
+    Public DialogError As Exception
+
+    ''' <summary>Throws what failed in a WhenShown action.</summary>
+    Public Sub CheckDialogs()
+        Dim ex = DialogError
+        DialogError = Nothing
+        If ex IsNot Nothing Then Throw New Exception("A dialog step failed", ex)
+    End Sub
+
     ''' <summary>Runs act on the first shown form of type T while the caller waits in a dialog.</summary>
     Public Sub WhenShown(Of T As Form)(act As Action(Of T))
         Dim timer As New Timer With {.Interval = 100}
@@ -58,10 +84,21 @@ Friend Module TestHost
                 If f IsNot Nothing Then
                     timer.Stop()
                     timer.Dispose()
-                    act(f)
+                    Try
+                        act(f)
+                    Catch ex As Exception
+                        DialogError = ex
+                        f.Close()
+                    End Try
                 End If
             End Sub
         timer.Start()
+    End Sub
+
+    ''' <summary>Picks a value in a combo box as a user does (SelectionChangeCommitted follows).</summary>
+    Public Sub Commit(combo As ComboBox, value As Object)
+        combo.SelectedValue = value
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(combo, {EventArgs.Empty})
     End Sub
 
     Public Function Settings() As OutlookAddIn2.My.MySettings
