@@ -24,7 +24,12 @@ Public Class CS_SSO
                 End If
             End If
 
-            Diagnostics.Process.Start(webURL)
+            ' Mono opens no URL through the shell; the desktop's opener does it there.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then
+                Diagnostics.Process.Start("xdg-open", webURL)
+            Else
+                Diagnostics.Process.Start(webURL)
+            End If
 
             Return True
         Catch ex As Exception

@@ -365,7 +365,7 @@ Public Class Order_Submit
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
-    Private Sub WebPageLoaded(sender As Object, e As WebBrowserNavigatedEventArgs)
+    Private Sub WebPageLoaded(sender As Object, e As CoreWebView2NavigationCompletedEventArgs) Handles CS_WebBrowser.NavigationCompleted
         Me.Text = CS_WebBrowser.CoreWebView2.DocumentTitle
         If CS_WebBrowser.CoreWebView2.DocumentTitle = "Cancel" Then
             Me.Close()

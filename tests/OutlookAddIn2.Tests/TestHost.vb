@@ -95,6 +95,29 @@ Friend Module TestHost
         timer.Start()
     End Sub
 
+    ''' <summary>Lets the windows run until done() holds (at most 20 s).</summary>
+    Public Sub PumpUntil(done As Func(Of Boolean))
+        Dim until = Now.AddSeconds(20)
+        While Not done() AndAlso Now < until
+            System.Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    ''' <summary>Types into a box and leaves it, as a user does.</summary>
+    Public Sub TypeInto(box As Control, text As String)
+        box.Text = text
+        For Each name In {"OnLeave", "OnLostFocus"}
+            GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+        Next
+    End Sub
+
+    ''' <summary>Picks the closing in the file picker by its search box, then OK.</summary>
+    Public Sub PickClosing(f As OutlookAddIn2.SelectFile, search As String)
+        f.txtSearch.Text = search
+        f.OK_Button.PerformClick()
+    End Sub
+
     ''' <summary>Picks a value in a combo box as a user does (SelectionChangeCommitted follows).</summary>
     Public Sub Commit(combo As ComboBox, value As Object)
         combo.SelectedValue = value
