@@ -34,7 +34,9 @@ Public Class CS_SetupEmail
     Public EMailBody As String = ""
     Public FileDirectory As String = ""
 
-    Public CS_Temp As String = "C:\CS_Temp"
+    ' Under Mono a backslash is no path separator and C: no drive: there the TempDir setting
+    ' (a folder of that machine) holds the downloads.
+    Public CS_Temp As String = If(Type.GetType("Mono.Runtime") Is Nothing, "C:\CS_Temp", My.Settings.TempDir)
 
     'Web Service Credentials
     Public SiteURL As String = ""
@@ -77,6 +79,8 @@ Public Class CS_SetupEmail
         DG_PartyList.EndEdit()
         DG_PartyList.Update()
         DG_Attachements.EndEdit()
+        ' The caller adds the addresses as the user left them in the box.
+        AdditionalEmails = txtAdditionalEmails.Text
 
         'get list of documents to attach
         arrDocumentAttachments.Clear()
@@ -92,7 +96,7 @@ Public Class CS_SetupEmail
                 'get the directory to save on first time 
                 If FileDirectory.Length = 0 Then
 
-                    FileDirectory = Me.CS_Temp & "\" & Trim(FileNbr) & "-" & Format(Now, "yyMMddhhmmss") & "\"
+                    FileDirectory = IO.Path.Combine(Me.CS_Temp, Trim(FileNbr) & "-" & Format(Now, "yyMMddhhmmss")) & IO.Path.DirectorySeparatorChar
                     ' Only invalid path characters are replaced; the drive colon and the
                     ' backslashes are valid path characters and survive.
                     FileDirectory = strCleanFilePath(FileDirectory)
@@ -254,7 +258,7 @@ Public Class CS_SetupEmail
 
     End Sub
 
-    Private Sub lbl_SelectedFile_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lbl_SelectedFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblSelectedFile.Click
 
         SelectFile()
     End Sub

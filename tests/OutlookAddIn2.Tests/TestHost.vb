@@ -76,11 +76,11 @@ Friend Module TestHost
     End Sub
 
     ''' <summary>Runs act on the first shown form of type T while the caller waits in a dialog.</summary>
-    Public Sub WhenShown(Of T As Form)(act As Action(Of T))
+    Public Sub WhenShown(Of T As Form)(act As Action(Of T), Optional ready As Func(Of T, Boolean) = Nothing)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
-                Dim f = System.Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                Dim f = System.Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso (ready Is Nothing OrElse ready(x)))
                 If f IsNot Nothing Then
                     timer.Stop()
                     timer.Dispose()

@@ -1,0 +1,74 @@
+''' <summary>MiveNix Email: a new mail linked to a closing from the compose window, then sent.</summary>
+<Collection("AddIn")>
+Public Class MiveNixEmailTests
+
+    Private Shared Sub Prepare()
+        UseSite()
+        Settings().CS_SendEmail = True
+        Settings().CS_TLSCheck = "Enabled - Default Not Checked"
+        Settings().TempDir = Path.Combine(Mailbox, "temp")
+    End Sub
+
+    <Fact>
+    Public Sub A_linked_mail_gets_the_template_parties_and_document_and_its_send_is_logged()
+        Prepare()
+        Dim mail = NewMail()
+        Dim compose = OpenInspector(mail, "Microsoft.Outlook.Mail.Compose")
+        WhenShown(Of OutlookAddIn2.SelectFile)(Sub(f) PickClosing(f, "Oak"))
+        WhenShown(Of OutlookAddIn2.CS_SetupEmail)(
+            Sub(f)
+                f.cb_EmailTemplates.SelectedIndex = f.cb_EmailTemplates.FindStringExact("Closing Update")
+                f.OutlookDataDS.Tables("Documents").Select("DocumentName = 'Purchase Contract'")(0)("SelectDoc") = 1
+                f.OK_Button.PerformClick()
+            End Sub, Function(f) f.OutlookDataDS IsNot Nothing)
+        WhenShown(Of OutlookAddIn2.EmailTemplateMissingFill)(
+            Sub(f)
+                f.DG_MissingFields.Rows(0).Cells("Value").Value = "WR-12345"
+                f.OK_Button.PerformClick()
+            End Sub)
+
+        compose.cb_SendMiveNix.PerformClick()
+        CheckDialogs()
+
+        Assert.Equal("Closing update for F-1001 - 12 Oak St", mail.Subject)
+        Assert.Contains("Dear Alice Walker,", mail.HTMLBody)
+        Assert.Contains("Wire reference: WR-12345", mail.HTMLBody)
+        Assert.Equal("alice.walker@home.example", mail.Recipients.Cast(Of Recipient).Single(Function(r) r.Type = OlMailRecipientType.olTo).Address)
+        Assert.Equal("carol.lee@bank.example", mail.Recipients.Cast(Of Recipient).Single(Function(r) r.Type = OlMailRecipientType.olCC).Address)
+        Assert.Contains("Purchase Contract.txt", mail.Attachments.Cast(Of Attachment).Select(Function(a) a.FileName))
+        Assert.Equal("F-1001", compose.btnFile.Label)
+        Assert.True(compose.cb_MiveNix_TLS.Checked)
+
+        Assert.True(mail.Send())
+        System.Windows.Forms.Application.OpenForms.OfType(Of OutlookAddIn2.ProcessingSend)().ToList().ForEach(Sub(f) f.Close())
+
+        Dim comm = Data("Communications").AsEnumerable().Last()
+        Assert.Equal(mail.Subject, comm("Subject"))
+        Assert.Equal(101, CInt(comm("Closing_id")))
+        Assert.Contains("4001", comm("DocList").ToString().Split(","c))
+        Assert.Equal("TLS - All Recipients Passed TLS check.", MailItem.Load(mail.FilePath).Headers("X-CSTLS"))
+    End Sub
+
+    <Fact>
+    Public Sub Cancel_unchecks_the_box_and_unchecking_unlinks_the_mail()
+        Prepare()
+        Dim compose = OpenInspector(NewMail(), "Microsoft.Outlook.Mail.Compose")
+        WhenShown(Of OutlookAddIn2.SelectFile)(Sub(f) f.Cancel_Button.PerformClick())
+        compose.cb_SendMiveNix.PerformClick()
+        CheckDialogs()
+        Assert.False(compose.cb_SendMiveNix.Checked)
+
+        WhenShown(Of OutlookAddIn2.SelectFile)(Sub(f) PickClosing(f, "Elm"))
+        WhenShown(Of OutlookAddIn2.CS_SetupEmail)(Sub(f) f.OK_Button.PerformClick(), Function(f) f.OutlookDataDS IsNot Nothing)
+        compose.cb_SendMiveNix.PerformClick()
+        CheckDialogs()
+        Assert.Equal("F-1002", compose.btnFile.Label)
+        Assert.Equal("102", compose.CSEmail_ClosingId)
+
+        compose.cb_SendMiveNix.PerformClick()
+        Assert.Equal("", compose.CSEmail_ClosingId)
+        Assert.Equal("Not Publishing", compose.btnFile.Label)
+        Assert.False(compose.btnFile.Enabled)
+    End Sub
+
+End Class
