@@ -438,7 +438,7 @@ Partial Public Class Publish
                         bntUncheckAll.Visible = False
                         ' Mono binds a grid's rows, and selects the first, only once its handle
                         ' exists, so the hidden grid gets its handle here.
-                        If DG_Attachements.Handle = IntPtr.Zero Then Exit Try
+                        Dim gridHandle As IntPtr = DG_Attachements.Handle
                     End If
                 Catch ex As Exception
 

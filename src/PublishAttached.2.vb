@@ -32,7 +32,12 @@ Partial Public Class PublishAttached
         NewRow.DocumentName = DocName
         NewRow.Type = fi.Extension
         NewRow.PublishAttachement = True
+        ' 0 until the attachment is published: the caller reads it for every row.
+        NewRow.Document_id = 0
         Me.EmailData.tbAttachements.AddtbAttachementsRow(NewRow)
+        ' Mono binds a grid's rows, and selects the first, only once its handle exists; the grid
+        ' stays hidden for a single attachment, so it gets its handle here.
+        Dim gridHandle As IntPtr = Me.DG_Attachements.Handle
         Return True
     End Function
     Public TempDir As String = "C:\CS_Temp"

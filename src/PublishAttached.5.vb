@@ -172,8 +172,9 @@ Partial Public Class PublishAttached
     End Function
 
     Private Sub dd_DocTemplate_SelectedIndexChanged(sender As Object, e As EventArgs) Handles dd_DocTemplate.SelectedIndexChanged
-        ' This only acts while the second tab is showing.
-        If TabControl1.SelectedIndex = 1 Then
+        ' This only acts while the second tab is showing, and not while DocSelctionChanging is set,
+        ' so that code changing the selection can stop this handler from writing to the row.
+        If TabControl1.SelectedIndex = 1 And Me.DocSelctionChanging = False Then
 
             If (Me.DG_Attachements.SelectedRows.Count > 0 And dd_DocTemplate.SelectedIndex >= 0) Then
                 If cb_PubAttachement1.Checked = False Then
