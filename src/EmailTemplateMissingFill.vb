@@ -13,11 +13,11 @@ Public Class EmailTemplateMissingFill
     Public Sub SetMissing(ByVal MissingMergeDS As DataSet)
         MissingTable = MissingMergeDS.Tables(0).Copy()
         If Not MissingTable.Columns.Contains("Value") Then MissingTable.Columns.Add("Value", GetType(String))
+        DG_MissingFields.AutoGenerateColumns = False
+        DG_MissingFields.Columns.Clear()
+        DG_MissingFields.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "Label", .DataPropertyName = "Label", .HeaderText = "Merge Field", .ReadOnly = True, .Width = 200})
+        DG_MissingFields.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "Value", .DataPropertyName = "Value", .HeaderText = "Value", .Width = 250})
         DG_MissingFields.DataSource = MissingTable
-        DG_MissingFields.Columns("MergeField").Visible = False
-        DG_MissingFields.Columns("Label").ReadOnly = True
-        DG_MissingFields.Columns("Label").Width = 200
-        DG_MissingFields.Columns("Value").Width = 250
     End Sub
 
     ''' <summary>The height the form needs to show every row and the buttons.</summary>

@@ -509,7 +509,7 @@ Public Class CS_Outlook2019Service
     Public Function ContactLookup(strUserName As String, strPassword As String, email1 As String, email2 As String, ByRef strReturnCode As Integer, ByRef strReturn As String, ByRef dsReturnDataSet As DataSet) As Boolean Implements ICS_Outlook2019.ContactLookup
         Dim contactCols = {"FirstName", "LastName", "Company_Name", "Email", "Street", "Unit", "City", "Region", "PostalCode", "RoleName", "CellPhone", "DirectPhone", "Telephone", "RepName"}
         Dim contacts = NewTable("Table", contactCols.SelectMany(Function(n) New Object() {n, GetType(String)}).ToArray())
-        Dim closings = NewTable("Table1", "General_File_Nbr", GetType(String), "Property_Street", GetType(String), "ClosingDate", GetType(Date), "FileStatus", GetType(String), "CreatedDate", GetType(Date), "AssignedTo", GetType(String))
+        Dim closings = NewTable("Table1", "General_File_Nbr", GetType(String), "Property_Street", GetType(String), "ClosingDate", GetType(String), "FileStatus", GetType(String), "CreatedDate", GetType(String), "AssignedTo", GetType(String))
         dsReturnDataSet = Wrap(contacts, closings)
         If Login(strUserName, strPassword) Is Nothing Then
             strReturn = Denied
@@ -520,7 +520,7 @@ Public Class CS_Outlook2019Service
             contacts.Rows.Add(contactCols.Select(Function(n) If(n = "RepName", CObj(FullName(If(u.IsNull("RepUserid"), Nothing, UserById(u("RepUserid"))))), u(n))).ToArray())
             For Each p In T("ClosingParties").AsEnumerable().Where(Function(x) CInt(x("Userid")) = CInt(u("Userid")))
                 Dim c = T("Closings").AsEnumerable().First(Function(x) CInt(x("Closing_id")) = CInt(p("Closing_id")))
-                closings.Rows.Add(c("General_File_Nbr"), c("Property_Street"), c("ClosingDate"), c("FileStatus"), c("CreatedDate"), FullName(UserById(c("AssignedUserid"))))
+                closings.Rows.Add(c("General_File_Nbr"), c("Property_Street"), CDate(c("ClosingDate")).ToString("MM/dd/yyyy"), c("FileStatus"), CDate(c("CreatedDate")).ToString("MM/dd/yyyy"), FullName(UserById(c("AssignedUserid"))))
             Next
         Next
         strReturnCode = contacts.Rows.Count
