@@ -17,6 +17,7 @@ Public Class PDFViewer
             Next
         End Using
         txtPages.Text = sb.ToString()
+        txtPages.Select(0, 0)
     End Sub
 
 End Class
