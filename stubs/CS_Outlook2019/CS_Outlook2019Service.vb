@@ -43,6 +43,14 @@ Public Class CS_Outlook2019Service
         Return If(Parties(CInt(c("Closing_id"))).Any(Function(p) CInt(p("Userid")) = CInt(user("Userid"))), c, Nothing)
     End Function
 
+    ''' <summary>The signed-in user (u) and the closing they may see, or Nothing with the reason in strReturn.</summary>
+    Private Function UserClosing(user As String, pwd As String, closingId As Object, ByRef u As DataRow, ByRef strReturn As String) As DataRow
+        u = Login(user, pwd)
+        Dim c = If(u Is Nothing, Nothing, Closing(u, closingId))
+        If c Is Nothing Then strReturn = If(u Is Nothing, Denied, "Closing not found.")
+        Return c
+    End Function
+
     Private Function PrimaryDisplay(c As DataRow) As String
         Dim names = Parties(CInt(c("Closing_id"))).Where(Function(p) p("Role").ToString() = "Buyer" OrElse p("Role").ToString() = "Seller").
             Select(Function(p) UserById(p("Userid"))("LastName").ToString())
@@ -168,12 +176,9 @@ Public Class CS_Outlook2019Service
     Public Function GetClosingParties(strUserName As String, strPassword As String, Closing_id As String, ByRef strReturnCode As Integer, ByRef strReturn As String, ByRef dsReturnDataSet As DataSet) As Boolean Implements ICS_Outlook2019.GetClosingParties
         Dim dt = NewTable("Table", "Userid", GetType(Integer), "Name2", GetType(String), "Role", GetType(String), "InternalRole", GetType(Boolean))
         dsReturnDataSet = Wrap(dt)
-        Dim u = Login(strUserName, strPassword)
-        Dim c = If(u Is Nothing, Nothing, Closing(u, Closing_id))
-        If c Is Nothing Then
-            strReturn = If(u Is Nothing, Denied, "Closing not found.")
-            Return False
-        End If
+        Dim u As DataRow = Nothing
+        Dim c = UserClosing(strUserName, strPassword, Closing_id, u, strReturn)
+        If c Is Nothing Then Return False
         For Each p In Parties(CInt(c("Closing_id")))
             dt.Rows.Add(p("Userid"), FullName(UserById(p("Userid"))) & " (" & p("Role").ToString() & ")", p("Role"), p("InternalRole"))
         Next
@@ -184,12 +189,9 @@ Public Class CS_Outlook2019Service
     Public Function GetCompleteTasks(strUserName As String, strPassword As String, Closing_id As String, ByRef strReturnCode As Integer, ByRef strReturn As String, ByRef dsReturnDataSet As DataSet) As Boolean Implements ICS_Outlook2019.GetCompleteTasks
         Dim dt = NewTable("Table", "Closing_Event_id", GetType(Integer), "Title", GetType(String))
         dsReturnDataSet = Wrap(dt)
-        Dim u = Login(strUserName, strPassword)
-        Dim c = If(u Is Nothing, Nothing, Closing(u, Closing_id))
-        If c Is Nothing Then
-            strReturn = If(u Is Nothing, Denied, "Closing not found.")
-            Return False
-        End If
+        Dim u As DataRow = Nothing
+        Dim c = UserClosing(strUserName, strPassword, Closing_id, u, strReturn)
+        If c Is Nothing Then Return False
         For Each task In T("Tasks").AsEnumerable().Where(Function(r) CInt(r("Closing_id")) = CInt(c("Closing_id")) AndAlso Not CBool(r("Completed")))
             dt.Rows.Add(task("Closing_Event_id"), task("Title"))
         Next
@@ -204,12 +206,9 @@ Public Class CS_Outlook2019Service
     Public Function GetFileDocuments(strUserName As String, strPassword As String, Closing_id As Integer, ByRef strReturnCode As Integer, ByRef strReturn As String, ByRef dsReturnDataSet As DataSet) As Boolean Implements ICS_Outlook2019.GetFileDocuments
         Dim dt = NewTable("Table", "CS_Document_id", GetType(Integer), "DocumentName", GetType(String), "CreatedDate", GetType(Date), "CreatedByUser", GetType(String), "Document_Template_id", GetType(Integer))
         dsReturnDataSet = Wrap(dt)
-        Dim u = Login(strUserName, strPassword)
-        Dim c = If(u Is Nothing, Nothing, Closing(u, Closing_id))
-        If c Is Nothing Then
-            strReturn = If(u Is Nothing, Denied, "Closing not found.")
-            Return False
-        End If
+        Dim u As DataRow = Nothing
+        Dim c = UserClosing(strUserName, strPassword, Closing_id, u, strReturn)
+        If c Is Nothing Then Return False
         For Each d In CurrentDocuments(Closing_id)
             dt.Rows.Add(d("CS_Document_id"), d("DocumentName"), d("CreatedDate"), FullName(UserById(d("CreatedByUserid"))), d("Document_Template_id"))
         Next
@@ -237,12 +236,9 @@ Public Class CS_Outlook2019Service
 
     Public Function AddDocument(strUserName As String, strPassword As String, Closing_id As Integer, DocName As String, Contents As Byte(), Extension As String, DocTemplate As Integer, IsSecure As String, CompleteTask As String, Notes As String, UserAcess As String, DocNotify As String, ConvertPDF As String, ByRef strReturnCode As Integer, ByRef strReturn As String) As Boolean Implements ICS_Outlook2019.AddDocument
         strReturnCode = 0
-        Dim u = Login(strUserName, strPassword)
-        Dim c = If(u Is Nothing, Nothing, Closing(u, Closing_id))
-        If c Is Nothing Then
-            strReturn = If(u Is Nothing, Denied, "Closing not found.")
-            Return False
-        End If
+        Dim u As DataRow = Nothing
+        Dim c = UserClosing(strUserName, strPassword, Closing_id, u, strReturn)
+        If c Is Nothing Then Return False
         SyncLock gate
             Dim id = store.NextId("Documents", "CS_Document_id", 5000)
             T("Documents").Rows.Add(id, Closing_id, DocName, Extension, If(DocTemplate > 0, CObj(DocTemplate), DBNull.Value), If(Contents, New Byte() {}),
@@ -257,12 +253,9 @@ Public Class CS_Outlook2019Service
 
     Public Function ReplaceDocument(strUserName As String, strPassword As String, Document_Id As Integer, Closing_id As Integer, DocName As String, Contents As Byte(), Extension As String, DocTemplate As Integer, IsSecure As String, CompleteTask As String, Notes As String, UserAcess As String, DocNotify As String, ConvertPDF As String, ByRef strReturnCode As Integer, ByRef strReturn As String) As Boolean Implements ICS_Outlook2019.ReplaceDocument
         strReturnCode = 0
-        Dim u = Login(strUserName, strPassword)
-        Dim c = If(u Is Nothing, Nothing, Closing(u, Closing_id))
-        If c Is Nothing Then
-            strReturn = If(u Is Nothing, Denied, "Closing not found.")
-            Return False
-        End If
+        Dim u As DataRow = Nothing
+        Dim c = UserClosing(strUserName, strPassword, Closing_id, u, strReturn)
+        If c Is Nothing Then Return False
         ' Document_Id 0: an older version of the same name, if there is one.
         Dim old = CurrentDocuments(Closing_id).FirstOrDefault(Function(d) If(Document_Id > 0, CInt(d("CS_Document_id")) = Document_Id,
                                                                      String.Equals(d("DocumentName").ToString(), DocName, StringComparison.OrdinalIgnoreCase)))
@@ -294,12 +287,9 @@ Public Class CS_Outlook2019Service
     End Function
 
     Public Function CreateEmailCommunication(strUserName As String, strPassword As String, Closing_id As Integer, EmailSubject As String, EmailDate As String, EmailBody As String, IsSecure As String, UserAcess As String, DocList As String, AddtionalEmails As String, CompleteTask As Integer, ByRef strReturnCode As Integer, ByRef strReturn As String) As Boolean Implements ICS_Outlook2019.CreateEmailCommunication
-        Dim u = Login(strUserName, strPassword)
-        Dim c = If(u Is Nothing, Nothing, Closing(u, Closing_id))
-        If c Is Nothing Then
-            strReturn = If(u Is Nothing, Denied, "Closing not found.")
-            Return False
-        End If
+        Dim u As DataRow = Nothing
+        Dim c = UserClosing(strUserName, strPassword, Closing_id, u, strReturn)
+        If c Is Nothing Then Return False
         strReturnCode = LogCommunication(u, Closing_id, "email", EmailSubject, EmailDate, EmailBody, IsSecure, UserAcess, DocList, AddtionalEmails, If(CompleteTask > 0, CompleteTask.ToString(), ""), -1, "logged")
         Return True
     End Function
@@ -341,12 +331,9 @@ Public Class CS_Outlook2019Service
         Dim docs = NewTable("Documents", "CS_Document_Id", GetType(Integer), "DocumentName", GetType(String), "DocumentExtension", GetType(String), "ContentSize", GetType(Integer),
                             "CreatedDate", GetType(Date), "MB", GetType(Decimal), "SelectDoc", GetType(Integer), "LocalFile", GetType(String))
         dsReturnDataSet = Wrap(partyTable, templates, docs)
-        Dim u = Login(strUserName, strPassword)
-        Dim c = If(u Is Nothing, Nothing, Closing(u, Closing_id))
-        If c Is Nothing Then
-            strReturn = If(u Is Nothing, Denied, "Closing not found.")
-            Return False
-        End If
+        Dim u As DataRow = Nothing
+        Dim c = UserClosing(strUserName, strPassword, Closing_id, u, strReturn)
+        If c Is Nothing Then Return False
         For Each p In Parties(CInt(c("Closing_id")))
             Dim pu = UserById(p("Userid"))
             If pu("Email").ToString().Length > 0 Then partyTable.Rows.Add(p("Userid"), FullName(pu) & " (" & p("Role").ToString() & ")", pu("Email"), 0, 0)
@@ -457,12 +444,9 @@ Public Class CS_Outlook2019Service
         Dim partyTable = NewTable("Parties", "Userid", GetType(Integer), "Name2", GetType(String), "CellPhone", GetType(String), "Email", GetType(String), "Recp_To", GetType(Integer))
         Dim templates = NewTable("EmailTemplates", "MessageID", GetType(Integer), "MessageName", GetType(String))
         dsReturnDataSet = Wrap(partyTable, templates)
-        Dim u = Login(strUserName, strPassword)
-        Dim c = If(u Is Nothing, Nothing, Closing(u, Closing_id))
-        If c Is Nothing Then
-            strReturn = If(u Is Nothing, Denied, "Closing not found.")
-            Return False
-        End If
+        Dim u As DataRow = Nothing
+        Dim c = UserClosing(strUserName, strPassword, Closing_id, u, strReturn)
+        If c Is Nothing Then Return False
         For Each p In Parties(CInt(c("Closing_id")))
             Dim pu = UserById(p("Userid"))
             If pu("CellPhone").ToString().Length > 0 Then partyTable.Rows.Add(p("Userid"), FullName(pu) & " (" & p("Role").ToString() & ")", pu("CellPhone"), DBNull.Value, 0)
@@ -496,12 +480,9 @@ Public Class CS_Outlook2019Service
     End Function
 
     Public Function SendTxtCommunicationTwilio(strUserName As String, strPassword As String, Closing_id As Integer, RecpCell As String, EmailDate As String, EmailSubject As String, EmailBody As String, UserAcess As String, CompleteTask As String, ByRef strReturnCode As Integer, ByRef strReturn As String) As Boolean Implements ICS_Outlook2019.SendTxtCommunicationTwilio
-        Dim u = Login(strUserName, strPassword)
-        Dim c = If(u Is Nothing, Nothing, Closing(u, Closing_id))
-        If c Is Nothing Then
-            strReturn = If(u Is Nothing, Denied, "Closing not found.")
-            Return False
-        End If
+        Dim u As DataRow = Nothing
+        Dim c = UserClosing(strUserName, strPassword, Closing_id, u, strReturn)
+        If c Is Nothing Then Return False
         strReturnCode = LogCommunication(u, Closing_id, "text", EmailSubject, EmailDate, EmailBody, "N", UserAcess, "", RecpCell, CompleteTask, -1, "queued")
         Return True
     End Function
