@@ -13,7 +13,6 @@ Namespace Microsoft.Office.Interop.Outlook
     End Enum
 
     Public Enum OlSaveAsType
-        olTXT = 0
         olRTF = 1
         olMSG = 3
         olHTML = 5
@@ -241,10 +240,6 @@ Namespace Microsoft.Office.Interop.Outlook
                 Return Address IsNot Nothing AndAlso MailboxAddress.TryParse(Address, Nothing)
             End Get
         End Property
-
-        Public Function Resolve() As Boolean
-            Return Resolved
-        End Function
     End Class
 
     Public Class Recipients
@@ -380,7 +375,6 @@ Namespace Microsoft.Office.Interop.Outlook
         Public Property CreationTime As Date = Now
         Public Property ReceivedTime As Date = Now
         Public Property Categories As String = ""
-        Public Property Sent As Boolean
         ''' <summary>The .eml file this mail is kept in (Save writes there).</summary>
         Public Property FilePath As String
         Public ReadOnly Property Recipients As New Recipients
@@ -546,15 +540,13 @@ Namespace Microsoft.Office.Interop.Outlook
         End Sub
 
         ''' <summary>olMSG (default): an Outlook .msg (MsgKit), or the MIME text where MsgKit cannot run;
-        ''' olHTML: HTMLBody; olRTF: RTFBody; olTXT: Body.</summary>
+        ''' olHTML: HTMLBody; olRTF: RTFBody.</summary>
         Public Sub SaveAs(ByVal Path As String, Optional ByVal Type As Object = OlSaveAsType.olMSG)
             Select Case CType(Type, OlSaveAsType)
                 Case OlSaveAsType.olHTML
                     File.WriteAllText(Path, HTMLBody)
                 Case OlSaveAsType.olRTF
                     File.WriteAllBytes(Path, RTFBody)
-                Case OlSaveAsType.olTXT
-                    File.WriteAllText(Path, Body)
                 Case Else
                     Dim eml = Path & ".eml"
                     ToMime().WriteTo(eml)
@@ -570,7 +562,6 @@ Namespace Microsoft.Office.Interop.Outlook
         ''' <summary>Raises the application's ItemSend; unless cancelled, files the mail in Sent/.</summary>
         Public Function Send() As Boolean
             If App IsNot Nothing AndAlso Not App.RaiseItemSend(Me) Then Return False
-            Sent = True
             If App IsNot Nothing AndAlso App.SentFolder IsNot Nothing Then
                 Directory.CreateDirectory(App.SentFolder)
                 ReceivedTime = Now

@@ -18,7 +18,6 @@ End Namespace
 Namespace Microsoft.Office.Core
     Public Interface IRibbonUI
         Sub Invalidate()
-        Sub InvalidateControl(ByVal ControlID As String)
     End Interface
 End Namespace
 
@@ -343,10 +342,6 @@ Namespace Microsoft.Office.Tools.Ribbon
         End Sub
 
         Private Sub Invalidate() Implements Core.IRibbonUI.Invalidate
-            RaiseEvent Invalidated(Me, EventArgs.Empty)
-        End Sub
-
-        Private Sub InvalidateControl(ControlID As String) Implements Core.IRibbonUI.InvalidateControl
             RaiseEvent Invalidated(Me, EventArgs.Empty)
         End Sub
     End Class
