@@ -852,7 +852,6 @@ Partial Class PublishAttached
         Me.dd_DocTemplate.DropDownHeight = 400
         Me.dd_DocTemplate.FormattingEnabled = True
         Me.dd_DocTemplate.IntegralHeight = False
-        Me.dd_DocTemplate.ItemHeight = 13
         Me.dd_DocTemplate.Location = New System.Drawing.Point(100, 83)
         Me.dd_DocTemplate.MaxDropDownItems = 20
         Me.dd_DocTemplate.Name = "dd_DocTemplate"
@@ -1667,6 +1666,7 @@ Partial Class PublishAttached
         '
         'DataGridView1
         '
+        Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.EntryIdDataGridViewTextBoxColumn, Me.CreationTimeDataGridViewTextBoxColumn, Me.SenderEmailAddressDataGridViewTextBoxColumn, Me.SubjectDataGridViewTextBoxColumn, Me.HTMLBodyDataGridViewTextBoxColumn, Me.BodyDataGridViewTextBoxColumn, Me.BodyFormatDataGridViewTextBoxColumn, Me.RecipientsDataGridViewTextBoxColumn, Me.AttachmentCntDataGridViewTextBoxColumn, Me.RTFBodyDataGridViewImageColumn, Me.CompleteTaskDataGridViewTextBoxColumn1, Me.PublishEmailDataGridViewTextBoxColumn})

@@ -40,6 +40,10 @@ Public Class PublishTests
                 SetRow(f, 0, 3, "Survey 12 Oak")
                 SetRow(f, 1, 2)
                 f.btnAttachContinue.PerformClick()
+                ' The Email page shows the mail, and an edited subject is the one logged.
+                Assert.EndsWith("Survey and contract for F-1001", f.txtEmailSubject.Text)
+                Assert.NotEqual("", f.lblEmailDate.Text)
+                f.txtEmailSubject.Text = "Oak St survey and contract"
                 f.btnEmailContinue.PerformClick()
                 f.btnConfirmPublish.PerformClick()
                 published = f.lblPubEmail.Text
@@ -49,7 +53,7 @@ Public Class PublishTests
         ribbon.btnPublish1.PerformClick()
         CheckDialogs()
 
-        Dim comm = Data("Communications").AsEnumerable().Single(Function(c) c("Subject").ToString().Contains("Survey and contract for F-1001"))
+        Dim comm = Data("Communications").AsEnumerable().Single(Function(c) c("Subject").ToString() = "Oak St survey and contract")
         Dim ids = comm("DocList").ToString().Split(","c)
         Dim docs = Data("Documents").AsEnumerable().Where(Function(d) ids.Contains(d("CS_Document_id").ToString())).ToList()
         Assert.Equal(2, docs.Count)
