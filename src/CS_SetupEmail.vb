@@ -362,7 +362,7 @@ Public Class CS_SetupEmail
 
 
                 'Email Templates
-                TemplateEmails.Clear()
+                TemplateEmails = New DataTable
                 TemplateEmails.Columns.Add("MessageName", GetType(String))
                 TemplateEmails.Columns.Add("MessageID", GetType(Integer))
                 ' The blank row carries -1, which SetTemplate treats as no template.

@@ -14,9 +14,13 @@ Public Class MiveNixEmailTests
         Prepare()
         Dim mail = NewMail()
         Dim compose = OpenInspector(mail, "Microsoft.Outlook.Mail.Compose")
-        WhenShown(Of OutlookAddIn2.SelectFile)(Sub(f) PickClosing(f, "Oak"))
+        WhenShown(Of OutlookAddIn2.SelectFile)(Sub(f) PickClosing(f, "Elm"))
         WhenShown(Of OutlookAddIn2.CS_SetupEmail)(
             Sub(f)
+                ' The closing picked again from the label brings its own templates and documents.
+                WhenShown(Of OutlookAddIn2.SelectFile)(Sub(s) PickClosing(s, "Oak"))
+                Raise(f.lblSelectedFile, "OnClick")
+                Assert.Contains("Purchase Contract", f.DG_Attachements.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("DocumentName").Value.ToString()))
                 f.cb_EmailTemplates.SelectedIndex = f.cb_EmailTemplates.FindStringExact("Closing Update")
                 f.OutlookDataDS.Tables("Documents").Select("DocumentName = 'Purchase Contract'")(0)("SelectDoc") = 1
                 f.OK_Button.PerformClick()

@@ -112,6 +112,11 @@ Friend Module TestHost
         Next
     End Sub
 
+    ''' <summary>Calls a control's protected On... method (OnClick, OnDoubleClick), as a user's click does.</summary>
+    Public Sub Raise(c As Control, method As String)
+        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Picks the closing in the file picker by its search box, then OK.</summary>
     Public Sub PickClosing(f As OutlookAddIn2.SelectFile, search As String)
         f.txtSearch.Text = search
