@@ -89,7 +89,6 @@ Partial Class Select_Website
         DataGridViewCellStyle4.SelectionForeColor = System.Drawing.Color.White
         Me.DG_SiteList.RowsDefaultCellStyle = DataGridViewCellStyle4
         Me.DG_SiteList.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DG_SiteList.RowTemplate.DefaultCellStyle.Padding = New System.Windows.Forms.Padding(0, 5, 0, 5)
         Me.DG_SiteList.RowTemplate.Height = 30
         Me.DG_SiteList.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DG_SiteList.Size = New System.Drawing.Size(271, 263)

@@ -126,8 +126,7 @@ Public Class Select_Website
                 siterow("SiteURL") = sat.SiteURL
                 siterow("SiteName") = sat.SiteName
                 SiteTable.Rows.Add(siterow)
-            End If
-            If sat.SiteURL.ToString.ToLower.Contains("localhost") Then
+            ElseIf sat.SiteURL.ToString.ToLower.Contains("localhost") Then
                 Dim siterow = SiteTable.NewRow
                 siterow("SiteURL") = sat.SiteURL
                 siterow("SiteName") = sat.SiteName

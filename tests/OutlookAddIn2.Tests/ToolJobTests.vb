@@ -26,6 +26,38 @@ Public Class ToolJobTests
     End Sub
 
     <Fact>
+    Public Sub With_two_sites_each_is_listed_once_and_the_chosen_one_takes_the_order_with_its_user()
+        UseSite()
+        Settings().AllowOrders = True
+        Settings().TempDir = Path.Combine(Mailbox, "temp")
+        ' The second site: the same stand-in under another address (the port written with a leading zero), with its other user.
+        Settings().WebsiteURL2 = Url.Replace("localhost:", "localhost:0")
+        Settings().UserName2 = "mbrown"
+        Settings().Password2 = "Brown#2"
+        Settings().WebsiteName2 = "Shelbyville Title"
+        Dim explorer = OpenExplorer(ReceivedMail("Order for 3 Pine Ct"))
+        Dim before = Data("OrderUploads").Rows.Count
+        Dim names As String() = Nothing
+        WhenShown(Of OutlookAddIn2.Select_Website)(
+            Sub(f)
+                names = f.DG_SiteList.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString()).ToArray()
+                f.DG_SiteList.CurrentCell = f.DG_SiteList.Rows(1).Cells(1)
+                Raise(f.DG_SiteList, "OnDoubleClick")
+            End Sub)
+
+        explorer.btnOrder.PerformClick()
+        CheckDialogs()
+        Dim order = System.Windows.Forms.Application.OpenForms.OfType(Of OutlookAddIn2.Order_Submit)().Last()
+        PumpUntil(Function() Data("OrderUploads").Rows.Count > before)
+        ' Closing the order window saves the settings: no later run may meet this run's second site.
+        Settings().WebsiteURL2 = ""
+        order.Close()
+
+        Assert.Equal({"Springfield Title", "Shelbyville Title"}, names)
+        Assert.Equal(2, CInt(Data("OrderUploads").AsEnumerable().Last()("Userid")))
+    End Sub
+
+    <Fact>
     Public Sub Settings_saves_a_site_that_survives_a_restart_of_the_settings()
         UseSite()
         Settings().WebsiteURL = ""
@@ -35,6 +67,7 @@ Public Class ToolJobTests
         Dim msg As String = Nothing
         WhenShown(Of OutlookAddIn2.CS_Settings)(
             Sub(f)
+                Assert.Matches("^Version: \d+\.\d+", f.lblVersion.Text)
                 TypeInto(f.UserSettings1.txtSiteURL, Url)
                 TypeInto(f.UserSettings1.txtUsername, "jsmith")
                 TypeInto(f.UserSettings1.txtPassword, "Closing#1")
