@@ -95,7 +95,10 @@ Public Class MailWindow
 
     Private Sub DoSend()
         TakeFields()
-        If mail.Send() Then
+        If mail.Recipients.Count = 0 Then
+            ' Outlook refuses the send before ItemSend, and the window stays open.
+            MessageBox.Show(Me, "There must be at least one name or contact group in the To, Cc, or Bcc box.", "Microsoft Outlook")
+        ElseIf mail.Send() Then
             Close()
         Else
             ShowMail()

@@ -12,6 +12,15 @@ Public Module Program
 
     <STAThread>
     Public Sub Main(args As String())
+        ' Outlook is no .NET program, so an add-in finds no entry assembly there (My.Application.Info
+        ' then reads the add-in's own): the host runs in a second application domain, which has none.
+        Dim outlookDomain = AppDomain.CreateDomain("Outlook", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        outlookDomain.SetData("args", args)
+        outlookDomain.DoCallBack(AddressOf RunOutlook)
+    End Sub
+
+    Private Sub RunOutlook()
+        Dim args = CType(AppDomain.CurrentDomain.GetData("args"), String())
         Mailbox = Path.GetFullPath(If(args.Length > 0, args(0), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Mailbox")))
         Directory.CreateDirectory(Path.Combine(Mailbox, "Inbox"))
         App = New Outlook.Application With {.SentFolder = Path.Combine(Mailbox, "Sent")}

@@ -7,6 +7,7 @@ Public Class RibbonBar
     Inherits FlowLayoutPanel
 
     Private ReadOnly ribbons As List(Of RibbonBase)
+    Private ReadOnly window As Object
     Private ReadOnly tabIds As String()
     ''' <summary>Raised after a control's click was handled.</summary>
     Public Event Clicked As EventHandler
@@ -14,6 +15,7 @@ Public Class RibbonBar
     ''' <param name="tabIds">Office tab ids to show; "" stands for the add-in's own tabs.</param>
     Public Sub New(window As Object, ribbonId As String, ParamArray tabIds As String())
         Me.tabIds = tabIds
+        Me.window = window
         Dock = DockStyle.Top
         AutoSize = True
         BackColor = Color.FromArgb(243, 243, 243)
@@ -62,6 +64,8 @@ Public Class RibbonBar
         c.AutoSize = True
         AddHandler c.Click,
             Sub()
+                ' As in Outlook, the window whose ribbon is clicked becomes the active one.
+                Program.App.CurrentWindow = window
                 item.PerformClick()
                 Redraw()
                 RaiseEvent Clicked(Me, EventArgs.Empty)
