@@ -108,7 +108,7 @@ Friend Module TestHost
     Public Sub TypeInto(box As Control, text As String)
         box.Text = text
         For Each name In {"OnLeave", "OnLostFocus"}
-            GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+            Raise(box, name)
         Next
     End Sub
 
