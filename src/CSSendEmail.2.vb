@@ -23,6 +23,7 @@ Public Class CSSendEmail
     Public OE_Set As Boolean = False
     Public OE_RecipTo As String = ""
     Public OE_RecipCC As String = ""
+    Private OE_RecipBCC As String = ""
     Public OE_Subject As String = ""
     Public OE_Attachments As String = ""
     Public OE_Body As String = ""
@@ -327,7 +328,7 @@ Public Class CSSendEmail
                             ' An attachment whose file name follows "cid:" in the HTML body is an
                             ' inline image and is left out of the snapshot. The restore loop below
                             ' uses the same test, so it never removes such an attachment.
-                            If oItem.HTMLBody.ToLower().Contains("cid:" & Att.FileName) = False Then
+                            If oItem.HTMLBody.ToLower().Contains("cid:" & Att.FileName.ToLower()) = False Then
                                 If OE_Attachments.Length > 0 Then OE_Attachments &= ";"
                                 OE_Attachments += Att.filename
                             End If
@@ -337,13 +338,16 @@ Public Class CSSendEmail
                         For Each Recip As Outlook.Recipient In oItem.Recipients
                             Dim ResEmail As String = ""
                             ResEmail = Globals.ThisAddIn.GetSMTPAddressForRecipient(Recip)
+                            If ResEmail.Length = 0 Then ResEmail = Recip.Name
 
-                            ' Only CC recipients with an address go to the CC list. To, BCC and CC
-                            ' entries with no address all land in the To list, and an empty
-                            ' address adds an empty piece there.
+                            ' CC and BCC recipients go to their own lists and all others to the To
+                            ' list. A recipient with no SMTP address is recorded by its display name.
                             If Recip.Type = Outlook.OlMailRecipientType.olCC And ResEmail.Length > 0 Then
                                 If OE_RecipCC.Length > 0 Then OE_RecipCC &= ";"
                                 OE_RecipCC &= ResEmail
+                            ElseIf Recip.Type = Outlook.OlMailRecipientType.olBCC And ResEmail.Length > 0 Then
+                                If OE_RecipBCC.Length > 0 Then OE_RecipBCC &= ";"
+                                OE_RecipBCC &= ResEmail
                             Else
                                 If OE_RecipTo.Length > 0 Then OE_RecipTo &= ";"
                                 OE_RecipTo &= ResEmail
@@ -356,6 +360,7 @@ Public Class CSSendEmail
                 ' Cleared before the dialog, so a cancelled re-link leaves no closing attached.
                 CSEmail_ClosingId = ""
                 CSEmail_FileNbr = ""
+                CSEmail_AttachedDocs = ""
                 If TypeOf e.Control.Context Is Microsoft.Office.Interop.Outlook.Inspector Then
                     Dim oInsp As Microsoft.Office.Interop.Outlook.Inspector = e.Control.Context
                     Dim oItem As Microsoft.Office.Interop.Outlook.MailItem = TryCast(oInsp.CurrentItem, Microsoft.Office.Interop.Outlook.MailItem)
@@ -374,8 +379,8 @@ Public Class CSSendEmail
                                 boolRestart = False
                                 For Each Att In oItem.Attachments
                                     I = I + 1
-                                    If oItem.HTMLBody.ToLower().Contains("cid:" & Att.FileName) = False Then
-                                        If OE_Attachments.Contains(Att.FileName) = False Then
+                                    If oItem.HTMLBody.ToLower().Contains("cid:" & Att.FileName.ToLower()) = False Then
+                                        If Array.IndexOf(OE_Attachments.Split(";"c), CStr(Att.FileName)) = -1 Then
                                             oItem.Attachments.Remove(I)
                                             boolRestart = True
                                             Exit For
@@ -391,18 +396,22 @@ Public Class CSSendEmail
                                 oItem.Recipients.Remove(1)
                             End While
 
-                            ' Pieces without "@" are skipped. This also drops the single empty
-                            ' piece that Split returns for an empty list, and any empty piece left
-                            ' by a recipient with no address.
+                            ' Empty pieces are skipped, including the single empty piece that
+                            ' Split returns for an empty list.
                             Dim aRecTo() As String = OE_RecipTo.Split(";")
                             For Each R In aRecTo
-                                If R.Contains("@") = True Then oItem.Recipients.Add(R)
+                                If R.Length > 0 Then oItem.Recipients.Add(R)
                             Next
 
 
                             Dim aRecCC() As String = OE_RecipCC.Split(";")
                             For Each R In aRecCC
-                                If R.Contains("@") = True Then oItem.Recipients.Add(R).Type = Outlook.OlMailRecipientType.olCC
+                                If R.Length > 0 Then oItem.Recipients.Add(R).Type = Outlook.OlMailRecipientType.olCC
+                            Next
+
+                            Dim aRecBCC() As String = OE_RecipBCC.Split(";")
+                            For Each R In aRecBCC
+                                If R.Length > 0 Then oItem.Recipients.Add(R).Type = Outlook.OlMailRecipientType.olBCC
                             Next
 
                         Catch ex As Exception
@@ -962,8 +971,8 @@ Public Class CSSendEmail
                 My.Settings.WebsiteURL = "https://"
                 bSave = True
             End If
-            If sUsername.Length = 0 Then
-                My.Settings.TempDir = TempDir
+            If TempDir.Length = 0 Then
+                My.Settings.TempDir = "C:\CS_Temp"
                 bSave = True
             End If
             If bSave = True Then
@@ -1010,7 +1019,7 @@ Public Class CSSendEmail
             Dim oExp As Microsoft.Office.Interop.Outlook.Explorer
             Dim oSel As Microsoft.Office.Interop.Outlook.Selection
             oExp = Globals.ThisAddIn.Application.ActiveExplorer
-            oSel = oExp.Selection
+            If oExp IsNot Nothing Then oSel = oExp.Selection
             ' An open message window takes priority over the explorer selection.
             If TypeName(Globals.ThisAddIn.Application.ActiveWindow) = "Inspector" Then
                 Dim obj As Object = Globals.ThisAddIn.Application.ActiveInspector.CurrentItem
@@ -1147,7 +1156,7 @@ Public Class CSSendEmail
             Dim oExp As Microsoft.Office.Interop.Outlook.Explorer
             Dim oSel As Microsoft.Office.Interop.Outlook.Selection
             oExp = Globals.ThisAddIn.Application.ActiveExplorer
-            oSel = oExp.Selection
+            If oExp IsNot Nothing Then oSel = oExp.Selection
             If TypeName(Globals.ThisAddIn.Application.ActiveWindow) = "Inspector" Then
                 Dim obj As Object = Globals.ThisAddIn.Application.ActiveInspector.CurrentItem
                 If TypeOf obj Is Microsoft.Office.Interop.Outlook.MailItem Then
@@ -1348,8 +1357,8 @@ Public Class CSSendEmail
                 My.Settings.WebsiteURL = "https://"
                 bSave = True
             End If
-            If sUsername.Length = 0 Then
-                My.Settings.TempDir = TempDir
+            If TempDir.Length = 0 Then
+                My.Settings.TempDir = "C:\CS_Temp"
                 bSave = True
             End If
             If bSave = True Then
@@ -1392,7 +1401,7 @@ Public Class CSSendEmail
             Dim oExp As Microsoft.Office.Interop.Outlook.Explorer
             Dim oSel As Microsoft.Office.Interop.Outlook.Selection
             oExp = Globals.ThisAddIn.Application.ActiveExplorer
-            oSel = oExp.Selection
+            If oExp IsNot Nothing Then oSel = oExp.Selection
             If TypeName(Globals.ThisAddIn.Application.ActiveWindow) = "Inspector" Then
                 Dim obj As Object = Globals.ThisAddIn.Application.ActiveInspector.CurrentItem
                 If TypeOf obj Is Microsoft.Office.Interop.Outlook.MailItem Then
