@@ -343,7 +343,7 @@ Public Class CSSendEmail
                             ' An attachment whose FileName appears in the body as "cid:" plus that
                             ' name is treated as an inline image. It is left out of the snapshot
                             ' list, and the restore loop never removes it.
-                            If omsg.HTMLBody.ToLower.Contains("cid:" & attach.FileName) Then
+                            If omsg.HTMLBody.ToLower.Contains("cid:" & attach.FileName.ToLower) Then
                                 'title logo image
                             Else
                                 If Me.OE_Attachments.Length > 0 Then
@@ -357,11 +357,17 @@ Public Class CSSendEmail
                         For Each oRecip As Outlook.Recipient In omsg.Recipients
                             Dim sAddress As String = ""
                             sAddress = Globals.ThisAddIn.GetSMTPAddressForRecipient(oRecip)
+                            If sAddress.Length = 0 Then sAddress = oRecip.Name
                             If oRecip.Type = Outlook.OlMailRecipientType.olCC And sAddress.Length > 0 Then
                                 If Me.OE_RecipCC.Length > 0 Then
                                     Me.OE_RecipCC &= ";"
                                 End If
                                 Me.OE_RecipCC &= sAddress
+                            ElseIf oRecip.Type = Outlook.OlMailRecipientType.olBCC And sAddress.Length > 0 Then
+                                If Me.OE_RecipBCC.Length > 0 Then
+                                    Me.OE_RecipBCC &= ";"
+                                End If
+                                Me.OE_RecipBCC &= sAddress
                             Else
                                 If Me.OE_RecipTo.Length > 0 Then
                                     Me.OE_RecipTo &= ";"
@@ -376,6 +382,7 @@ Public Class CSSendEmail
                 ' when the setup form returns OK.
                 CSEmail_ClosingId = ""
                 CSEmail_FileNbr = ""
+                CSEmail_AttachedDocs = ""
 
                 If TypeOf e.Control.Context Is Outlook.Inspector Then
                     OutlookApp = CType(e.Control.Context, Outlook.Inspector)
@@ -411,13 +418,12 @@ Public Class CSSendEmail
                                         ' attachment, because Attachments.Remove takes an index,
                                         ' not the object.
                                         bAttach1 = bAttach1 + 1
-                                        If .HTMLBody.ToLower.Contains("cid:" & attach.FileName) Then
+                                        If .HTMLBody.ToLower.Contains("cid:" & attach.FileName.ToLower) Then
                                             'title logo image
                                         Else
-                                            ' This is a substring test on the ";"-joined snapshot
-                                            ' list, not an exact match on each name. An attachment
-                                            ' is kept if its name occurs anywhere in that string.
-                                            If Me.OE_Attachments.Contains(attach.FileName) Then
+                                            ' An attachment is kept if its name is one of the
+                                            ' names in the ";"-joined snapshot list.
+                                            If Array.IndexOf(Me.OE_Attachments.Split(";"c), CStr(attach.FileName)) >= 0 Then
 
                                             Else
                                                 .Attachments.Remove(bAttach1)
@@ -448,20 +454,27 @@ Public Class CSSendEmail
                                 emailarry = Me.OE_RecipTo.Split(";")
                                 For Each nemail In emailarry
                                     ' Split on an empty snapshot gives one empty entry. That
-                                    ' entry, and any other without "@", is skipped rather than
-                                    ' added as a recipient.
-                                    If nemail.Contains("@") Then
+                                    ' entry is skipped rather than added as a recipient.
+                                    If nemail.Length > 0 Then
                                         .Recipients.Add(nemail)
                                     End If
                                 Next
                                 emailarry = Me.OE_RecipCC.Split(";")
                                 For Each nemail In emailarry
-                                    If nemail.Contains("@") Then
+                                    If nemail.Length > 0 Then
                                         Dim outRecipCC As Outlook.Recipient
                                         outRecipCC = .Recipients.Add(nemail)
                                         outRecipCC.Type = Outlook.OlMailRecipientType.olCC
                                     End If
 
+                                Next
+                                emailarry = Me.OE_RecipBCC.Split(";")
+                                For Each nemail In emailarry
+                                    If nemail.Length > 0 Then
+                                        Dim outRecipBCC As Outlook.Recipient
+                                        outRecipBCC = .Recipients.Add(nemail)
+                                        outRecipBCC.Type = Outlook.OlMailRecipientType.olBCC
+                                    End If
                                 Next
 
 
@@ -934,6 +947,7 @@ Public Class CSSendEmail
     Public OE_Set As Boolean = False
     Public OE_RecipTo As String = ""
     Public OE_RecipCC As String = ""
+    Public OE_RecipBCC As String = ""
     Public OE_Subject As String = ""
     Public OE_Attachments As String = ""
     Public OE_Body As String = ""
@@ -1231,8 +1245,8 @@ Public Class CSSendEmail
                 My.Settings.WebsiteURL = "https://"
                 bCheckSettings = True
             End If
-            If UserName.Length = 0 Then
-                My.Settings.TempDir = TempDir
+            If TempDir.Length = 0 Then
+                My.Settings.TempDir = "C:\CS_Temp"
                 bCheckSettings = True
             End If
             If bCheckSettings Then
@@ -1302,10 +1316,10 @@ Public Class CSSendEmail
 
             Dim olExp As Outlook.Explorer
             olExp = Globals.ThisAddIn.Application.ActiveExplorer()
-            ' The selection is read before the window type is checked, so an active explorer is
-            ' needed on both paths. Any exception in this method is caught by the outer Catch with
-            ' no message.
-            Dim explSelection = olExp.Selection
+            ' The selection is read before the window type is checked. Without an active explorer
+            ' it is Nothing, which only the selection path uses. Any exception in this method is
+            ' caught by the outer Catch with no message.
+            Dim explSelection = If(olExp IsNot Nothing, olExp.Selection, Nothing)
             ' An open message window takes priority over the explorer selection. The Exit Sub
             ' means the selection is ignored whenever an Inspector is active.
             If TypeName(Globals.ThisAddIn.Application.ActiveWindow) = "Inspector" Then
@@ -1446,7 +1460,7 @@ Public Class CSSendEmail
         Try
             Dim olExp As Outlook.Explorer
             olExp = Globals.ThisAddIn.Application.ActiveExplorer()
-            Dim explSelection = olExp.Selection
+            Dim explSelection = If(olExp IsNot Nothing, olExp.Selection, Nothing)
             If TypeName(Globals.ThisAddIn.Application.ActiveWindow) = "Inspector" Then
                 Dim InspectorItem As Object = Globals.ThisAddIn.Application.ActiveInspector.CurrentItem
                 If TypeOf InspectorItem Is Outlook.MailItem Then
@@ -1543,6 +1557,10 @@ Public Class CSSendEmail
                         Dim outScreenMessage As String = ""
                         Dim outDS As New DataSet
                         Dim queryResult As Boolean = CSWebEscrow.ContactLookup(cUsername, cPassword, bFromEmail, "", outPublic_Closing_id, outScreenMessage, outDS)
+                        If Not queryResult OrElse outDS.Tables.Count = 0 Then
+                            MsgBox("Contact lookup could not be completed. " & outScreenMessage, MsgBoxStyle.OkOnly, "Contact Lookup")
+                            Exit Sub
+                        End If
 
                         ' Only the first table of the returned DataSet is checked. Any rows in it
                         ' open the match form, and an empty table opens the not-found form.
@@ -1569,7 +1587,9 @@ Public Class CSSendEmail
 
 
         Catch ex As Exception
-            '
+            MsgBox("Contact Lookup Error: " + ex.Message, MsgBoxStyle.OkOnly, "Contact Lookup")
+            Dim errnotify As New ErrorNotify
+            errnotify.SendError(ex, "")
         End Try
 
     End Sub
@@ -1672,8 +1692,8 @@ Public Class CSSendEmail
                 My.Settings.WebsiteURL = "https://"
                 bCheckSettings = True
             End If
-            If UserName.Length = 0 Then
-                My.Settings.TempDir = TempDir
+            If TempDir.Length = 0 Then
+                My.Settings.TempDir = "C:\CS_Temp"
                 bCheckSettings = True
             End If
             If bCheckSettings Then
@@ -1744,7 +1764,7 @@ Public Class CSSendEmail
 
             Dim olExp As Outlook.Explorer
             olExp = Globals.ThisAddIn.Application.ActiveExplorer()
-            Dim explSelection = olExp.Selection
+            Dim explSelection = If(olExp IsNot Nothing, olExp.Selection, Nothing)
             If TypeName(Globals.ThisAddIn.Application.ActiveWindow) = "Inspector" Then
                 Dim InspectorItem As Object = Globals.ThisAddIn.Application.ActiveInspector.CurrentItem
                 If TypeOf InspectorItem Is Outlook.MailItem Then

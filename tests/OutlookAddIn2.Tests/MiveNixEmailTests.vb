@@ -56,7 +56,9 @@ Public Class MiveNixEmailTests
     <Fact>
     Public Sub Cancel_unchecks_the_box_and_unchecking_unlinks_the_mail()
         Prepare()
-        Dim compose = OpenInspector(NewMail(), "Microsoft.Outlook.Mail.Compose")
+        Dim mail = NewMail()
+        mail.Recipients.Add("carol.lee@bank.example").Type = OlMailRecipientType.olBCC
+        Dim compose = OpenInspector(mail, "Microsoft.Outlook.Mail.Compose")
         WhenShown(Of OutlookAddIn2.SelectFile)(Sub(f) f.Cancel_Button.PerformClick())
         compose.cb_SendMiveNix.PerformClick()
         CheckDialogs()
@@ -67,6 +69,8 @@ Public Class MiveNixEmailTests
         compose.cb_SendMiveNix.PerformClick()
         CheckDialogs()
         Assert.Equal("F-1002", compose.btnFile.Label)
+        ' Checked again, the mail is set back as it was: the blind copy stays blind.
+        Assert.Equal(CInt(OlMailRecipientType.olBCC), mail.Recipients(1).Type)
         Assert.Equal("102", compose.CSEmail_ClosingId)
 
         compose.cb_SendMiveNix.PerformClick()
