@@ -69,7 +69,7 @@ Public Class CS_Encryption
 
             End Using
         Catch ex As Exception
-
+            Throw
         End Try
 
         Return cipherText
