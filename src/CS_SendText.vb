@@ -103,6 +103,11 @@ Public Class CS_SendText
                     End If
                     Dim objError As New ErrorNotify
                     objError.SendError(ex, "")
+                    Me.Cursor = Cursors.Default
+                    OK_Button.Enabled = True
+                    Cancel_Button.Enabled = True
+                    MsgBox(ex.Message, vbOKOnly, "Send Text: Unable to send")
+                    Return
                 End Try
             Next
             ' This marks the Email values written above as unchanged rows.
@@ -168,6 +173,7 @@ Public Class CS_SendText
             Dim NameNbr As String = ""
 
             If EmailSuccess = True Then
+                Dim SendErrors As String = ""
                 For Each prtyrow As DataRow In OutlookDataDS.Tables("Parties").Rows
                     Try
                         If prtyrow("Recp_To") = 1 Then
@@ -175,8 +181,12 @@ Public Class CS_SendText
                             Dim SendId As Integer = 0
                             Dim strError As String = ""
                             Dim SendResult As Boolean = CS_OutlookService.SendTxtCommunicationTwilio(SiteUserName, SitePassword, Selected_Closing_id, strRecp, Now, TxtSubject, strMsg, lblCompleteTaskList, CompletedTasks, SendId, strError)
+                            If SendResult = False Then
+                                SendErrors &= strRecp & ": " & strError & vbCrLf
+                            End If
                         End If
                     Catch ex As Exception
+                        SendErrors &= ex.Message & vbCrLf
                         If My.Settings.WebsiteName.ToLower = "debug" Then
                             Me.Cursor = Cursors.Default
                             MsgBox("Text Set (570): " & ex.Message)
@@ -195,8 +205,12 @@ Public Class CS_SendText
                                 Dim SendId As Integer = 0
                                 Dim strError As String = ""
                                 Dim SendResult As Boolean = CS_OutlookService.SendTxtCommunicationTwilio(SiteUserName, SitePassword, Selected_Closing_id, liteEmail, Now, TxtSubject, strMsg, "", CompletedTasks, SendId, strError)
+                                If SendResult = False Then
+                                    SendErrors &= liteEmail & ": " & strError & vbCrLf
+                                End If
                             End If
                         Catch ex As Exception
+                            SendErrors &= ex.Message & vbCrLf
                             If My.Settings.WebsiteName.ToLower = "debug" Then
                                 Me.Cursor = Cursors.Default
                                 MsgBox("Text Set (570): " & ex.Message)
@@ -206,7 +220,12 @@ Public Class CS_SendText
                         End Try
                     Next
                 End If
-                Me.Text = "Sending Complete"
+                If SendErrors.Length > 0 Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox(SendErrors, vbOKOnly, "Send Text: Unable to send")
+                Else
+                    Me.Text = "Sending Complete"
+                End If
                 Cancel_Button.Text = "Close"
                 Me.Cursor = Cursors.Default
                 Cancel_Button.Enabled = True
@@ -316,6 +335,8 @@ Public Class CS_SendText
 
                 End Try
                 ' arrEmailTemplates is the full list that FilterTemplateList filters from.
+                cb_EmailTemplates.DataSource = Nothing
+                cb_EmailTemplates.Items.Clear()
                 arrEmailTemplates.Clear()
                 For Each docrow In OutlookDataDS.Tables("EmailTemplates").Rows
                     arrEmailTemplates.Add(docrow("MessageName").ToString)
