@@ -20,6 +20,7 @@ Public Class CS_Settings
             lblVersion.Text = "Version: " + My.Application.Info.Trademark.ToString
             Dim cat As Outlook.Categories = Globals.ThisAddIn.Application.Session.Categories
             Dim count As Integer = cat.Count
+            cbCategory.Items.Clear()
             ' Outlook collections are 1-based, hence 1 To Count. The name test ignores case, so an
             ' existing "ClosingSite" category in any casing hides the create button.
             For x As Integer = 1 To count
