@@ -85,7 +85,7 @@ Public Class ContactLookup
             If UserN.Length = 0 Then My.Settings.UserName = "USERNAME" : setval = True
             If PassW.Length = 0 Then My.Settings.Password = "PASSWORD" : setval = True
             If WebU.Length = 0 Then My.Settings.WebsiteURL = "https://" : setval = True
-            If UserN.Length = 0 Then My.Settings.TempDir = TempDir : setval = True
+            If TempDir.Length = 0 Then My.Settings.TempDir = "C:\CS_Temp" : setval = True
             If setval = True Then My.Settings.Save()
 
             Dim NumWeb As Integer = 1
@@ -108,11 +108,13 @@ Public Class ContactLookup
                 Pub.SetSearchFile = SetFile
                 Pub.ShowDialog()
                 Pub.BringToFront()
+                Pub.Dispose()
             Else
                 Dim SelW As New Select_Website
                 SelW.ShowDialog()
                 Dim SelectedW As String = SelW.SelectedSite
                 Dim SelectedText As String = "Publish: " & SelW.SelectedSiteName
+                SelW.Dispose()
                 If SelectedW.Length > 0 Then
                     Dim Pub As New Publish
                     Pub.SetWebsite = SelectedW
@@ -121,9 +123,11 @@ Public Class ContactLookup
                     Pub.SetSearchFile = SetFile
                     Pub.ShowDialog()
                     Pub.BringToFront()
+                    Pub.Dispose()
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
