@@ -28,14 +28,16 @@ Public Class GemBoxPDF
             End Sub
 
 
+            Dim writer As StreamWriter = Nothing
             Try
                 Dim Input As String = File.ReadAllText(SourceFile)
                 ' The source file itself is overwritten with the cleaned text before loading.
                 Input = StripUnicodeCharactersFromString2(Input)
-                Dim writer As New StreamWriter(SourceFile, False)
+                writer = New StreamWriter(SourceFile, False)
                 writer.WriteLine(Input)
                 writer.Close()
             Finally
+                If writer IsNot Nothing Then writer.Close()
             End Try
 
 
