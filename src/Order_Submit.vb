@@ -24,6 +24,7 @@ Public Class Order_Submit
     Private WSSettingsValid As Boolean = False
     Private OrderDS3, OrderDS2, OrderDS As DataSet
     Private isLoading As Boolean = True
+    Private BrowserReady As Task
     Dim oWS As New CS_WebService.CS_Outlook2019
     Private Email_Attachments As New DataTable("Attachments")
     Public Sub SetMsgLabel(ByVal Msg As String)
@@ -424,21 +425,22 @@ Public Class Order_Submit
     Private Async Sub Order_Submit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' This applies to the whole process and must be set before any web service call.
         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
-        ' Await returns control here, so Shown can fire before browser setup and SetWindowSize
-        ' have finished.
-        Await InitBrowser()
-        SetWindowSize()
         lbl_Message.Text = ""
         lbl_Message.Text = "Connecting"
         TimerLoad.Enabled = True
+        ' Await returns control here, so Shown can fire before browser setup and SetWindowSize
+        ' have finished.
+        BrowserReady = InitBrowser()
+        Await BrowserReady
+        SetWindowSize()
     End Sub
 
 
     Private Async Sub NavigateToPage(ByVal rtnMsg As String)
-        ' Shown can reach this before InitBrowser completes, so the core is created on demand
+        ' Shown can reach this before InitBrowser completes, so it waits for that setup
         ' before navigating.
         If Me.CS_WebBrowser.CoreWebView2 Is Nothing Then
-            Await Me.CS_WebBrowser.EnsureCoreWebView2Async()
+            Await BrowserReady
         End If
         Me.CS_WebBrowser.CoreWebView2.Navigate(rtnMsg)
     End Sub
