@@ -103,7 +103,7 @@ Partial Public Class Publish
                         rowItem.ReceivedTime = Format(cstTime, "MM/dd/yyyy hh:mm tt")
 
                         Dim cstTime2 As DateTime = TimeZoneInfo.ConvertTimeFromUtc(myitem.CreationTime.ToUniversalTime(), cstZone)
-                        rowItem.CreationTime = Format(cstTime2, "MM/dd/yyyy hh:mm:ss")
+                        rowItem.CreationTime = Format(cstTime2, "MM/dd/yyyy hh:mm:ss tt")
                     End If
                 Catch ex As Exception
                 End Try
@@ -165,9 +165,9 @@ Partial Public Class Publish
                                     Dim PR_SMTP_ADDRESS As String = _
                                       "http://schemas.microsoft.com/mapi/proptag/" & _
                                       "0x39FE001E"
-                                    rowItem.SenderEmailAddress = _
-                                        TryCast(oSender.PropertyAccessor.GetProperty _
-                                        (PR_SMTP_ADDRESS), String)
+                                    fromEmailAddr = _
+                                        If(TryCast(oSender.PropertyAccessor.GetProperty _
+                                        (PR_SMTP_ADDRESS), String), "")
                             End Select
                         Else
                         End If
@@ -332,7 +332,7 @@ Partial Public Class Publish
                 ' publishing.
                 For Each a As Outlook.Attachment In myitem.Attachments
                     Try
-                        If CurMail.HTMLBody.ToLower.Contains("cid:" & a.FileName) Then
+                        If CurMail.HTMLBody.ToLower.Contains("cid:" & a.FileName.ToLower) Then
                             ''skip inline pictures
                         Else
                             ' Each listed row adds 23 px to the grid height used when scrolling is
@@ -587,6 +587,7 @@ Partial Public Class Publish
                 GoTo Finished
             End If
         Catch ex As Exception
+            rtnValue = WSUrl & " - " & ex.Message
             WSSettingsValid = False
             GoTo Finished
         End Try
