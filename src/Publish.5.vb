@@ -388,14 +388,14 @@ Partial Public Class Publish
                     Exit Select
                 Case Else
 
-                    ' Keeps tab, LF, CR, &H20 to &HD7FF and &HE000 to &HFFFD. A Char never exceeds
-                    ' &HFFFF, so the third test always skips, and every other character is
-                    ' dropped, including each half of a surrogate pair.
+                    ' Keeps tab, LF, CR, &H20 to &HD7FF, &HE000 to &HFFFD and both halves of a
+                    ' well-formed surrogate pair. Every other character is dropped, including an
+                    ' unpaired surrogate.
                     If (C < Chr(&H20)) OrElse (C > ChrW(&HD7FF)) Then
 
                         If (C < ChrW(&HE000)) OrElse (C > ChrW(&HFFFD)) Then
 
-                            If (AscW(C) < &H10000) OrElse (AscW(C) > &H10FFFF) Then
+                            If Not (Char.IsSurrogatePair(Content, i) OrElse (i > 0 AndAlso Char.IsSurrogatePair(Content, i - 1))) Then
                                 Continue For
                             End If
                         End If
@@ -575,7 +575,7 @@ Partial Public Class Publish
             Exit Sub
         End If
         ' Single quotes are doubled for the filter syntax, so typing Bay's gives Like '%Bay''s%'.
-        MyFiles.Tables(0).DefaultView.RowFilter = "PrimaryDisplay Like '%" & Trim(txtSearch.Text).Replace("'", "''") & "%'"
+        MyFiles.Tables(0).DefaultView.RowFilter = "PrimaryDisplay Like '%" & EscapeLikeValue(Trim(txtSearch.Text).Replace("'", "''")) & "%'"
         Me.DG_FileList.ClearSelection()
         Me.DG_FileList.DataSource = MyFiles.Tables(0).DefaultView
 
@@ -615,5 +615,18 @@ Partial Public Class Publish
 
         End Try
     End Sub
+
+    Private Shared Function EscapeLikeValue(value As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each ch As Char In value
+            Select Case ch
+                Case "*"c, "%"c, "["c, "]"c
+                    sb.Append("[").Append(ch).Append("]")
+                Case Else
+                    sb.Append(ch)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
 
 End Class
