@@ -224,6 +224,7 @@ Partial Public Class Publish
     End Sub
     Private Sub cbEmailCompleteTask_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbEmailCompleteTask.SelectedIndexChanged
         ' The task choice is written to the first tbEmail row.
+        If cbEmailCompleteTask.SelectedIndex < 0 Then Return
         Dim r As DataSet1.tbEmailRow = EmailData.tbEmail.Rows(0)
         Dim r2 As DataRowView = cbEmailCompleteTask.Items(cbEmailCompleteTask.SelectedIndex)
         r.CompleteTask = r2("Closing_Event_id")
@@ -260,8 +261,6 @@ Partial Public Class Publish
 
     End Sub
     Private Sub txtAttachTitle1_TextChanged(sender As Object, e As EventArgs) Handles txtAttachTitle1.TextChanged
-        EnableAttachContinue()
-
         Try
             ' With AutoPublish on, typing a title also ticks the publish box for the attachment.
             If Not SkipTemplateApply And Not isInitializing And TabControl1.SelectedIndex = 1 And Not DocSelctionChanging Then
@@ -273,12 +272,15 @@ Partial Public Class Publish
 
 
             Me.Validate()
+            ' The binding writes the typed name to the row only after this handler, so it is
+            ' written here, and the new name is the one checked below.
+            txtAttachTitle1.DataBindings("Text").WriteValue()
             TbAttachementsBindingSource.EndEdit()
 
         Catch ex As Exception
 
         End Try
-
+        EnableAttachContinue()
 
     End Sub
     Public Sub EnableAttachContinue()
@@ -290,7 +292,7 @@ Partial Public Class Publish
                 If r.PublishAttachement Then
                     Dim text As String = r.DocumentName.ToString
                     If text.Length = 0 Then
-                        btnAttachContinue.Enabled = True
+                        x = True
                     End If
                 End If
             Next
@@ -360,7 +362,7 @@ Partial Public Class Publish
     Public Sub SetWindowSize()
         Try
 
-            If IsNumeric(My.Settings.CS_SetupEmail_h.ToString) And IsNumeric(My.Settings.CS_SetupEmail_w) Then
+            If IsNumeric(My.Settings.Publish_h.ToString) And IsNumeric(My.Settings.Publish_w) Then
                 Dim h As Integer = My.Settings.Publish_h
                 Dim w As Integer = My.Settings.Publish_w
                 If h > 0 And w > 0 Then
@@ -464,7 +466,7 @@ Partial Public Class Publish
 
     End Sub
     Private Sub cbEmailCompleteTask_LostFocus(sender As Object, e As EventArgs) Handles cbEmailCompleteTask.LostFocus
-        If TabControl1.SelectedIndex = 2 Then
+        If TabControl1.SelectedIndex = 2 AndAlso cbEmailCompleteTask.SelectedIndex >= 0 Then
             Dim r As DataSet1.tbEmailRow = EmailData.tbEmail.Rows(0)
             Dim r2 As DataRowView = cbEmailCompleteTask.Items(cbEmailCompleteTask.SelectedIndex)
 

@@ -37,6 +37,9 @@ Public Class PublishTests
         WhenShown(Of OutlookAddIn2.Publish)(
             Sub(f)
                 PickFile(f, "Oak")
+                ' An attachment to publish needs a name before the pages go on.
+                SetRow(f, 0, 3, "")
+                Assert.False(f.btnAttachContinue.Enabled)
                 SetRow(f, 0, 3, "Survey 12 Oak")
                 SetRow(f, 1, 2)
                 f.btnAttachContinue.PerformClick()
