@@ -87,11 +87,12 @@ Partial Public Class Publish
             reportGrid.DataSource = MySource
             ' Apostrophes are doubled so typed text cannot end the filter's string literal early.
             ' The two placeholder entries are always kept in the filtered list.
-            MySource.Filter = "DocumentTemplate like '%" & currtext.Replace("'", "''") & "%' "
+            MySource.Filter = "DocumentTemplate like '%" & EscapeLikeValue(currtext.Replace("'", "''")) & "%' "
             MySource.Filter &= " or DocumentTemplate = 'Select Document Template' "
             MySource.Filter &= " or DocumentTemplate = 'REPLACE EXISTING DOCUMENT' "
             MySource.Sort = "Sort,  DocumentTemplate "
             dd_DocTemplate.DataSource = MySource
+            reportGrid.Dispose()
 
         Else
             ResetDocumentTemplatedropDown()
@@ -185,8 +186,10 @@ Partial Public Class Publish
         If dd_DocTemplate.SelectedIndex = -1 Then
             ResetDocumentTemplatedropDown()
             dd_DocTemplate.SelectedValue = 0
-            Dim Selected_Row As Integer = Me.DG_Attachements.SelectedRows(0).Index
-            Dim MyCurrentRow As DataSet1.tbAttachementsRow = EmailData.tbAttachements.Rows(Selected_Row)
+            If Me.DG_Attachements.SelectedRows.Count > 0 Then
+                Dim Selected_Row As Integer = Me.DG_Attachements.SelectedRows(0).Index
+                Dim MyCurrentRow As DataSet1.tbAttachementsRow = EmailData.tbAttachements.Rows(Selected_Row)
+            End If
             dd_DocTemplate.SelectedValue = 0
 
             Me.Validate()
@@ -212,6 +215,7 @@ Partial Public Class Publish
         MySource.Sort = "Sort,  DocumentTemplate "
 
         dd_DocTemplate.DataSource = MySource
+        reportGrid.Dispose()
     End Sub
 
     Private Sub cbDocAccess1_LostFocus(sender As Object, e As EventArgs) Handles cbDocAccess1.LostFocus
