@@ -229,7 +229,7 @@ Partial Public Class PublishAttached
             Dim newTempRow As DataRow = DocumentTemplates.Tables(0).NewRow()
             newTempRow("Document_Template_Id") = 0
             newTempRow("DocumentTemplate") = "Select Document Template"
-            newRow("Sort") = 0
+            newTempRow("Sort") = 0
             DocumentTemplates.Tables(0).Rows.Add(newTempRow)
             'Sort Datatable
             If ValidSet = True Then
@@ -488,7 +488,8 @@ Partial Public Class PublishAttached
                     Case Else
                         IsLegal = (AscW(c) >= &H20 AndAlso AscW(c) <= &HD7FF) OrElse
                                   (AscW(c) >= &HE000 AndAlso AscW(c) <= &HFFFD) OrElse
-                                  (AscW(c) >= &H10000 AndAlso AscW(c) <= &H10FFFF)
+                                  (Char.IsHighSurrogate(c) AndAlso i + 1 < Content.Length AndAlso Char.IsLowSurrogate(Content(i + 1))) OrElse
+                                  (Char.IsLowSurrogate(c) AndAlso i > 0 AndAlso Char.IsHighSurrogate(Content(i - 1)))
                 End Select
                 If IsLegal Then
                     sb.Append(c)
