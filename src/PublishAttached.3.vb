@@ -170,7 +170,7 @@ Partial Public Class PublishAttached
 
         ' Single quotes are doubled so the text cannot end the filter literal early. The % on both
         ' sides gives a substring match.
-        MyFiles.Tables(0).DefaultView.RowFilter = "PrimaryDisplay Like '%" + Replace(Trim(txtSearch.Text), "'", "''") + "%'"
+        MyFiles.Tables(0).DefaultView.RowFilter = "PrimaryDisplay Like '%" + EscapeLikeValue(Trim(txtSearch.Text)) + "%'"
 
         DG_FileList.ClearSelection()
         DG_FileList.DataSource = MyFiles.Tables(0).DefaultView
@@ -444,8 +444,10 @@ Partial Public Class PublishAttached
             Dim TaskDTable As DataTable
             ' A copy is bound so this combo keeps its own position instead of sharing selection
             ' with cbCompleteTask1 on the same table.
+            Dim prevValue As Object = cbEmailCompleteTask.SelectedValue
             TaskDTable = TaskList.Tables(0).Copy
             cbEmailCompleteTask.DataSource = TaskDTable
+            If prevValue IsNot Nothing Then cbEmailCompleteTask.SelectedValue = prevValue
 
         Catch ex As Exception
 
