@@ -279,6 +279,7 @@ Partial Public Class PublishAttached
     Private Sub cbEmailCompleteTask_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbEmailCompleteTask.SelectedIndexChanged
         Dim row As DataSet1.tbEmailRow
         ' Email task choices are stored on the first tbEmail row.
+        If cbEmailCompleteTask.SelectedIndex < 0 Then Return
         row = EmailData.tbEmail.Rows(0)
         Dim itemCurrent As DataRowView = CType(cbEmailCompleteTask.Items(cbEmailCompleteTask.SelectedIndex), DataRowView)
         row.CompleteTask = itemCurrent("Closing_Event_id")
@@ -287,17 +288,20 @@ Partial Public Class PublishAttached
 
     Private Sub txtAttachTitle1_TextChanged(sender As Object, e As EventArgs) Handles txtAttachTitle1.TextChanged
 
-        EnableAttachContinue()
         Try
             If Not SkipTemplateApply And Not isInitializing And TabControl1.SelectedIndex = 1 And Not DocSelctionChanging Then
                 cbUserModified.Checked = True
                 If Not cb_PubAttachement1.Checked And AutoPublish Then cb_PubAttachement1.Checked = True
             End If
             Me.Validate()
+            ' The binding writes the typed name to the row only after this handler, so it is
+            ' written here, and the new name is the one checked below.
+            Me.txtAttachTitle1.DataBindings("Text").WriteValue()
             Me.TbAttachementsBindingSource.EndEdit()
         Catch ex As Exception
 
         End Try
+        EnableAttachContinue()
     End Sub
     Public Sub EnableAttachContinue()
         btnAttachContinue.Enabled = False
@@ -306,7 +310,7 @@ Partial Public Class PublishAttached
             For Each att In EmailData.tbAttachements.Rows
                 If att.PublishAttachement Then
                     Dim docname As String = att.DocumentName.ToString
-                    If docname.Length = 0 Then btnAttachContinue.Enabled = True
+                    If docname.Length = 0 Then anyblank = True
                 End If
             Next
         Catch ex As Exception
@@ -358,7 +362,7 @@ Partial Public Class PublishAttached
     End Sub
     Public Sub SetWindowSize()
         Try
-            If IsNumeric(My.Settings.CS_SetupEmail_h.ToString) And IsNumeric(My.Settings.CS_SetupEmail_w) Then
+            If IsNumeric(My.Settings.Publish_h.ToString) And IsNumeric(My.Settings.Publish_w) Then
                 Dim pubh As Integer = My.Settings.Publish_h
                 Dim pubw As Integer = My.Settings.Publish_w
                 ' Zero or negative saved values mean no size has been saved yet, so the designer
@@ -458,7 +462,7 @@ Partial Public Class PublishAttached
     End Sub
 
     Private Sub cbEmailCompleteTask_LostFocus(sender As Object, e As EventArgs) Handles cbEmailCompleteTask.LostFocus
-        If TabControl1.SelectedIndex = 2 Then
+        If TabControl1.SelectedIndex = 2 AndAlso cbEmailCompleteTask.SelectedIndex >= 0 Then
             Dim row As DataSet1.tbEmailRow
             row = EmailData.tbEmail.Rows(0)
             Dim itemCurrent As DataRowView = CType(cbEmailCompleteTask.Items(cbEmailCompleteTask.SelectedIndex), DataRowView)
