@@ -132,6 +132,8 @@ Partial Public Class PublishAttached
             bindingSrc.Sort = "Sort,  DocumentTemplate "
 
             dd_DocTemplate.DataSource = bindingSrc
+            Me.Controls.Remove(myDataGridView)
+            myDataGridView.Dispose()
 
         End If
 
@@ -257,6 +259,8 @@ Partial Public Class PublishAttached
         bindingSrc.Sort = "Sort,  DocumentTemplate "
 
         dd_DocTemplate.DataSource = bindingSrc
+        Me.Controls.Remove(myDataGridView)
+        myDataGridView.Dispose()
     End Sub
 
     Private Sub cbDocAccess1_LostFocus(sender As Object, e As EventArgs) Handles cbDocAccess1.LostFocus
@@ -272,9 +276,11 @@ Partial Public Class PublishAttached
             ResetDocumentTemplatedropDown()
             dd_DocTemplate.SelectedValue = 0
             ' A grid row must be selected here, or indexing SelectedRows(0) throws.
-            Dim index As Integer = DG_Attachements.SelectedRows(0).Index
+            If DG_Attachements.SelectedRows.Count > 0 Then
+                Dim index As Integer = DG_Attachements.SelectedRows(0).Index
 
-            Dim DocRow As DataSet1.tbAttachementsRow = CType(EmailData.tbAttachements.Rows(index), DataSet1.tbAttachementsRow)
+                Dim DocRow As DataSet1.tbAttachementsRow = CType(EmailData.tbAttachements.Rows(index), DataSet1.tbAttachementsRow)
+            End If
             dd_DocTemplate.SelectedValue = 0
             Me.Validate()
 
