@@ -537,7 +537,7 @@ Public Class PublishAttachments
 
             ' A positive ReturnCode is the new document's id, and it is kept in
             ' Published_Document_id. Otherwise that field keeps its -1 default.
-            If ReturnCode > 0 Then
+            If Success = True And ReturnCode > 0 Then
                 Published_Document_id = ReturnCode
                 If idList.Length > 0 Then
                     idList += ","
@@ -550,6 +550,12 @@ Public Class PublishAttachments
                 lbDP.ForeColor = System.Drawing.Color.Green
                 lblPublishInfo.ForeColor = System.Drawing.Color.Green
                 lblPublishDocs.ForeColor = System.Drawing.Color.Green
+            Else
+                lblPublishResults.Text = "Publish Error"
+                lblPublishResults.ForeColor = System.Drawing.Color.Red
+                ToolStripStatusLabel1.Text = "Publish Error"
+                PublishAction = True
+                Exit Sub
             End If
             Me.lblPublishResults.Text = sPublished
             ToolStripStatusLabel1.Text = "Publish Complete: " & sPublished
