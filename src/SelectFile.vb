@@ -7,7 +7,7 @@ Imports System.ComponentModel
 ''' number. Selected_Closing_id is -1 when nothing is chosen.
 ''' </summary>
 Public Class SelectFile
-    Public Selected_Closing_id As Integer
+    Public Selected_Closing_id As Integer = -1
     Public Selected_FileNbr As String
     Public WSURL As String = ""
     Public WSUsername As String = ""
@@ -334,7 +334,7 @@ Public Class SelectFile
     ''' </summary>
     Public Sub SetWindowSize()
         Try
-            If IsNumeric(My.Settings.CS_SetupEmail_h.ToString) And IsNumeric(My.Settings.CS_SetupEmail_w) Then
+            If IsNumeric(My.Settings.SelectFile_h.ToString) And IsNumeric(My.Settings.SelectFile_w) Then
                 Dim dif_h As Integer = CInt(My.Settings.SelectFile_h)
                 Dim dif_w As Integer = CInt(My.Settings.SelectFile_w)
                 If dif_h < 100 Or dif_w < 100 Then
