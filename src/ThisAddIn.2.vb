@@ -113,8 +113,10 @@ Partial Public Class ThisAddIn
                                 End If
                             Else
                                 ' WSUsername and WSPassword are class fields shared across sends.
-                                ' If no configured site matches WSURL, they keep the values from
-                                ' the previous send.
+                                ' They are cleared first, so a WSURL that matches no configured
+                                ' site gets empty values.
+                                WSUsername = ""
+                                WSPassword = ""
                                 GetSiteSettings(WSURL, WSUsername, WSPassword)
                                 TLSCheck.WSURL = WSURL
                                 TLSCheck.WSUsername = WSUsername
@@ -201,6 +203,8 @@ Partial Public Class ThisAddIn
                             ' Unlike the TLS block, a failure here cancels the send rather than
                             ' falling back to defaults.
                             WSURL = CSEmail.CSEmail_MiveNix
+                            WSUsername = ""
+                            WSPassword = ""
                             GetSiteSettings(WSURL, WSUsername, WSPassword)
                         Catch ex As Exception
                             MsgBox("Mivenix Website Error Contact Support", MsgBoxStyle.Critical, "Error")
@@ -210,6 +214,7 @@ Partial Public Class ThisAddIn
                             Catch ex2 As Exception
 
                             End Try
+                            processWindow.Close()
                             Cancel = True
                             Exit Sub
                         End Try
@@ -248,7 +253,7 @@ Partial Public Class ThisAddIn
                                     ' Attachments referenced as "cid:" in the HTML are inline
                                     ' images. They are kept out of the table and the warning, and
                                     ' are handled later by ReplaceEmbeddedImages.
-                                    If thisEmail.HTMLBody.ToLower().Contains("cid:" & attach.FileName) Then
+                                    If thisEmail.HTMLBody.ToLower().Contains("cid:" & attach.FileName.ToLower()) Then
                                     Else
                                         Dim Doc As DataSet1.tbAttachementsRow = newAttachements.tbAttachements.NewtbAttachementsRow
                                         ' Holds Outlook's 1-based attachment Index as text. Later
@@ -328,6 +333,7 @@ Partial Public Class ThisAddIn
                                         ProcessingLog += "Attachements Show Warning - Don't Publish" & vbNewLine
                                     Case DialogResult.Cancel
                                         ProcessingLog += "Attachements Show Warning - Cancel" & vbNewLine
+                                        processWindow.Close()
                                         Cancel = True
                                         Exit Sub
                                     Case DialogResult.Yes
@@ -337,6 +343,7 @@ Partial Public Class ThisAddIn
                                         PublishAttached.Password = WSPassword
                                         PublishAttached.WSUrl = WSURL
                                         PublishAttached.SetClosing(ClosingId, CSEmail.CSEmail_FileNbr)
+                                        Dim SavedFiles As New List(Of String)
                                         For Each ad As DataSet1.tbAttachementsRow In newAttachements.tbAttachements.Rows
                                             If ad.Document_id = 0 Then
                                                 For Each attach As Outlook.Attachment In thisEmail.Attachments
@@ -363,6 +370,7 @@ Partial Public Class ThisAddIn
                                                         End If
                                                         ProcessingLog += "Save file " & SaveAs & vbNewLine
                                                         thisEmail.Attachments(ad.Attachement_id).SaveAsFile(SaveAs)
+                                                        SavedFiles.Add(SaveAs)
                                                         PublishAttached.AddAttachment(ad.Attachement_id, SaveAs, docname)
                                                         ProcessingLog += "Publish Document Dialog - " & docname & vbNewLine
                                                     End If
@@ -373,6 +381,14 @@ Partial Public Class ThisAddIn
                                         ' through and still map back whatever the dialog returned.
                                         Select Case (PublishAttached.ShowDialog())
                                             Case DialogResult.Abort
+                                                For Each SavedFile As String In SavedFiles
+                                                    Try
+                                                        IO.File.Delete(SavedFile)
+                                                    Catch ex As Exception
+
+                                                    End Try
+                                                Next
+                                                processWindow.Close()
                                                 Cancel = True
                                                 Exit Sub
                                             Case DialogResult.Cancel
@@ -442,7 +458,7 @@ Partial Public Class ThisAddIn
                                 Case Outlook.OlBodyFormat.olFormatRichText
                                     CommBody = thisEmail.HTMLBody
                                 Case Outlook.OlBodyFormat.olFormatPlain
-                                    CommBody = "<pre>" & thisEmail.Body & "</pre>"
+                                    CommBody = "<pre>" & System.Net.WebUtility.HtmlEncode(thisEmail.Body) & "</pre>"
                                 Case Else
                                     CommBody = thisEmail.HTMLBody
                             End Select
@@ -479,21 +495,20 @@ Partial Public Class ThisAddIn
                                 MsgBox(Recipients, , "Recipient List")
                             End If
 
-                            ' This rebuilds CommBody from the mail's own body. The "<pre>" wrap
-                            ' and the embedded-image replacement made above are therefore not kept
-                            ' whenever attachment names are appended.
+                            ' This appends the attachment names to CommBody, so the "<pre>" wrap
+                            ' and the embedded-image replacement made above are kept.
                             If DocumentNames.Length > 0 Then
                                 ProcessingLog += "Append Attachment Info" & vbNewLine
                                 Try
                                     Select Case thisEmail.BodyFormat
                                         Case Outlook.OlBodyFormat.olFormatHTML
-                                            CommBody = thisEmail.HTMLBody & "<br><hr>The following attachement were also included in email: " & DocumentNames & "<br><br>"
+                                            CommBody = CommBody & "<br><hr>The following attachement were also included in email: " & DocumentNames & "<br><br>"
                                         Case Outlook.OlBodyFormat.olFormatRichText
-                                            CommBody = thisEmail.HTMLBody & vbNewLine & vbNewLine & "The following attachement were also included in email: " & DocumentNames
+                                            CommBody = CommBody & vbNewLine & vbNewLine & "The following attachement were also included in email: " & DocumentNames
                                         Case Outlook.OlBodyFormat.olFormatPlain
-                                            CommBody = thisEmail.Body & vbNewLine & vbNewLine & "The following attachement were also included in email: " & DocumentNames
+                                            CommBody = CommBody & vbNewLine & vbNewLine & "The following attachement were also included in email: " & DocumentNames
                                         Case Else
-                                            CommBody = thisEmail.HTMLBody & "<br><hr>The following attachement were also included in email: " & DocumentNames & "<br><br>"
+                                            CommBody = CommBody & "<br><hr>The following attachement were also included in email: " & DocumentNames & "<br><br>"
                                     End Select
                                 Catch ex As Exception
                                     ProcessingLog += "Append Attachment Info Error:" & ex.Message & " - " & ex.Source.ToString() & vbNewLine

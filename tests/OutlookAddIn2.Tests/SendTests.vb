@@ -90,8 +90,11 @@ Public Class SendTests
         CloseStatus()
         Assert.Contains("bob.jones@mail.example", MailItem.Load(mail.FilePath).Headers("X-CSTLS"))
 
-        ' Cancel on the attachment warning holds the mail; OK sends it without publishing.
+        ' Cancel on the attachment warning holds the mail; OK sends it without publishing. The log
+        ' keeps a plain-text mail as text, with the attachment names added to it.
         Dim held = LinkedMail("Oak", compose)
+        held.BodyFormat = OlBodyFormat.olFormatPlain
+        held.Body = "Reply to <carol.lee@bank.example>"
         Dim before = Data("Communications").Rows.Count
         WhenShown(Of OutlookAddIn2.AttachmentWarning)(Sub(f) f.Cancel_Button.PerformClick())
         Assert.False(held.Send())
@@ -105,6 +108,8 @@ Public Class SendTests
         Dim comm = Data("Communications").AsEnumerable().Last()
         Assert.Equal("Appraisal for Oak", comm("Subject"))
         Assert.Equal("", comm("DocList").ToString())
+        Assert.StartsWith("<pre>Reply to &lt;carol.lee@bank.example&gt;</pre>", comm("Body").ToString())
+        Assert.Contains("Appraisal Oak.txt", comm("Body").ToString())
     End Sub
 
 End Class
