@@ -41,7 +41,7 @@ Public Class ThisAddIn
     End Sub
     ''' <summary>
     ''' These are class fields and keep their values between sends. GetSiteSettings writes them only
-    ''' on a match, so if no configured site matches, the previous send's credentials remain.
+    ''' on a match, so the send clears them before each lookup.
     ''' </summary>
     Dim WSUsername As String = ""
     Dim WSPassword As String = ""
@@ -129,7 +129,7 @@ Public Class ThisAddIn
                         'Check TLS - First get Filenumber...
                         Dim CheckResults As Integer
                         Dim EmailList As String = ""
-                        WSURL = ""
+                        WSURL = "" : WSUsername = "" : WSPassword = ""
                         ' An empty ribbon URL means the primary settings are used. Otherwise the
                         ' matching configured site is looked up. Any exception falls back to the
                         ' primary settings.
@@ -226,14 +226,14 @@ Public Class ThisAddIn
                             CSAlertFeedback = CSAlertFeedback & "Not Closing ID" & vbCrLf
                         End If
                         'Setup the Web Service VARS.
-                        WSURL = ""
+                        WSURL = "" : WSUsername = "" : WSPassword = ""
                         ' Any exception while resolving the site credentials cancels the send,
                         ' unlike the TLS step, which falls back to the primary settings.
                         Try
                             WSURL = CSRibbon.CSEmail_MiveNix
                             Call GetSiteSettings(WSURL, WSUsername, WSPassword)
                         Catch ex As Exception
-                            MsgBox("Error", "Mivenix Website Error Contact Support")
+                            MsgBox("Error", , "Mivenix Website Error Contact Support")
                             ' Only the feedback text is recorded here, and the send is then held.
                             CSAlertFeedback = CSAlertFeedback & "Mivenix Website Error Contact Support: " & ex.Message & vbCrLf
                             Try
@@ -284,7 +284,7 @@ Public Class ThisAddIn
                                     ' Attachments referenced by "cid:" in the HTML are inline
                                     ' images. They are neither counted nor listed, so they never
                                     ' trigger the warning.
-                                    If CSMail.HTMLBody.ToLower.Contains("cid:" & Attach.FileName) Then
+                                    If CSMail.HTMLBody.ToLower.Contains("cid:" & Attach.FileName.ToLower) Then
                                         ' Attachement is embeded..
                                     Else
                                         'Display the delete option....
@@ -369,6 +369,7 @@ Public Class ThisAddIn
                                         'Dont Break comntineu to add to COmm log.
                                     Case Windows.Forms.DialogResult.Cancel
                                         CSAlertFeedback = CSAlertFeedback & "Attachements Show Warning - Cancel" & vbCrLf
+                                        CSStatus.Close()
                                         Cancel = True
                                         Exit Sub
                                     Case Windows.Forms.DialogResult.Yes
@@ -376,6 +377,7 @@ Public Class ThisAddIn
                                         'Show Publish Screen
                                         'Add files to list, ability to add any already attached files.
                                         Dim PublicshDialog As New PublishAttached
+                                        Dim TempCopies As New System.Collections.Generic.List(Of String)
                                         PublicshDialog.Username = WSUsername
                                         PublicshDialog.Password = WSPassword
                                         PublicshDialog.WSUrl = WSURL
@@ -412,6 +414,7 @@ Public Class ThisAddIn
                                                         End If
                                                         CSAlertFeedback = CSAlertFeedback & "Save file " & tempfilename & vbCrLf
                                                         CSMail.Attachments(AA.Attachement_id).SaveAsFile(tempfilename)
+                                                        TempCopies.Add(tempfilename)
                                                         PublicshDialog.AddAttachment(AA.Attachement_id, tempfilename, CSnewFile)
                                                         CSAlertFeedback = CSAlertFeedback & "Publish Document Dialog - " & CSnewFile & vbCrLf
                                                     End If
@@ -424,6 +427,13 @@ Public Class ThisAddIn
                                             ' logging. Only Abort holds the send.
                                             Case Windows.Forms.DialogResult.Cancel
                                             Case Windows.Forms.DialogResult.Abort
+                                                For Each TempCopy As String In TempCopies
+                                                    Try
+                                                        File.Delete(TempCopy)
+                                                    Catch ex As Exception
+                                                    End Try
+                                                Next
+                                                CSStatus.Close()
                                                 Cancel = True
                                                 Exit Sub
                                         End Select
@@ -533,13 +543,13 @@ Public Class ThisAddIn
                                 Try
                                     Select Case CSMail.BodyFormat
                                         Case OlBodyFormat.olFormatHTML
-                                            Body = CSMail.HTMLBody & "<br><hr>The following attachement were also included in email: " & CS_Attachments & "<br><br>"
+                                            Body = Body & "<br><hr>The following attachement were also included in email: " & CS_Attachments & "<br><br>"
                                         Case OlBodyFormat.olFormatRichText
-                                            Body = CSMail.HTMLBody & vbCrLf & vbCrLf & "The following attachement were also included in email: " & CS_Attachments
+                                            Body = Body & vbCrLf & vbCrLf & "The following attachement were also included in email: " & CS_Attachments
                                         Case OlBodyFormat.olFormatPlain
-                                            Body = CSMail.Body & vbCrLf & vbCrLf & "The following attachement were also included in email: " & CS_Attachments
+                                            Body = Body & vbCrLf & vbCrLf & "The following attachement were also included in email: " & CS_Attachments
                                         Case Else
-                                            Body = CSMail.HTMLBody & "<br><hr>The following attachement were also included in email: " & CS_Attachments & "<br><br>"
+                                            Body = Body & "<br><hr>The following attachement were also included in email: " & CS_Attachments & "<br><br>"
                                     End Select
                                 Catch ex As Exception
                                     CSAlertFeedback = CSAlertFeedback & "Append Attachment Info Error:" & ex.Message & " - " & ex.Source.ToString & vbCrLf
