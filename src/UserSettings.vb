@@ -411,10 +411,11 @@ Public Class UserSettings
     End Sub
 
     ''' <summary>
-    ''' Leave fires before LostFocus, so CheckURL has already cleaned the text that is stored here.
+    ''' With the mouse LostFocus fires before Leave, so CheckURL is run here to clean the text before it is stored.
     ''' </summary>
     Private Sub txtSiteURL_LostFocus(sender As Object, e As EventArgs) Handles txtSiteURL.LostFocus
         'Trim Site URL
+        CheckURL(txtSiteURL, e)
         txtSiteURL.Text = Trim(txtSiteURL.Text)
         Sites(SelectedSite).SiteURL = txtSiteURL.Text
 
@@ -531,6 +532,7 @@ Public Class UserSettings
                 NewURL = .Text.ToLower
                 NewURL = Trim(NewURL)
                 NewURL = Replace(NewURL, "https://", "")
+                NewURL = Replace(NewURL, "http://", "")
                 If InStr(NewURL, "/") Then
                     Dim pos As Integer = InStr(NewURL, "/")
                     If pos > 3 Then
