@@ -445,7 +445,7 @@ Partial Public Class Publish
             ' Id 0 is the value selected below, so this prompt row is the initial choice.
             newrow2("Document_Template_Id") = 0
             newrow2("DocumentTemplate") = "Select Document Template"
-            newrow("Sort") = 0
+            newrow2("Sort") = 0
             DocumentTemplates.Tables(0).Rows.Add(newrow2)
 
             ' The local rows are added even when the service call fails, but the combo is only
