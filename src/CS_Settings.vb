@@ -69,9 +69,9 @@ Public Class CS_Settings
             ' and Enum.Parse accepts that digit form. A family name of three characters or fewer,
             ' including the empty value left by reset, keeps the form font.
             If My.Settings.fontfamily.ToString.Length > 3 Then
-                Dim armynum As FontStyle = [Enum].Parse(GetType(FontStyle), My.Settings.fontstyle, True)
-                Dim armyfont As New Font(My.Settings.fontfamily.ToString, My.Settings.fontsize, armynum)
-                lblFont.Font = armyfont
+                Dim savedStyle As FontStyle = [Enum].Parse(GetType(FontStyle), My.Settings.fontstyle, True)
+                Dim savedFont As New Font(My.Settings.fontfamily.ToString, My.Settings.fontsize, savedStyle)
+                lblFont.Font = savedFont
             End If
         Catch ex As Exception
         End Try
@@ -593,9 +593,9 @@ Public Class CS_Settings
         ' The dialog opens on the stored font when a family name is saved, otherwise on the form
         ' font.
         If My.Settings.fontfamily.ToString.Length > 0 Then
-            Dim armynum As FontStyle = [Enum].Parse(GetType(FontStyle), My.Settings.fontstyle, True)
-            Dim armyfont As New Font(My.Settings.fontfamily.ToString, My.Settings.fontsize, armynum)
-            FontDialog1.Font = armyfont
+            Dim savedStyle As FontStyle = [Enum].Parse(GetType(FontStyle), My.Settings.fontstyle, True)
+            Dim savedFont As New Font(My.Settings.fontfamily.ToString, My.Settings.fontsize, savedStyle)
+            FontDialog1.Font = savedFont
         End If
 
         If FontDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -607,9 +607,9 @@ Public Class CS_Settings
             My.Settings.Save()
             Try
                 If My.Settings.fontfamily.ToString.Length > 3 Then
-                    Dim armynum As FontStyle = [Enum].Parse(GetType(FontStyle), My.Settings.fontstyle, True)
-                    Dim armyfont As New Font(My.Settings.fontfamily.ToString, My.Settings.fontsize, armynum)
-                    lblFont.Font = armyfont
+                    Dim savedStyle As FontStyle = [Enum].Parse(GetType(FontStyle), My.Settings.fontstyle, True)
+                    Dim savedFont As New Font(My.Settings.fontfamily.ToString, My.Settings.fontsize, savedStyle)
+                    lblFont.Font = savedFont
                 End If
             Catch ex As Exception
             End Try
