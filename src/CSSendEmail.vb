@@ -91,12 +91,8 @@ Public Class CSSendEmail
 
 
             ' The checkbox states are copied into the public fields that other code reads.
-            Dim eCheckTlS As Boolean
-            eCheckTlS = cb_MiveNix_TLS.Checked
-            Me.CheckTLS = eCheckTlS
-            Dim eSendEmail As Boolean
-            eSendEmail = cb_SendMiveNix.Checked
-            Me.CSEMail = eSendEmail
+            Me.CheckTLS = cb_MiveNix_TLS.Checked
+            Me.CSEMail = cb_SendMiveNix.Checked
 
             CSPublish1.Visible = False
             CSPublish2.Visible = True
