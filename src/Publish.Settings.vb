@@ -457,6 +457,7 @@ Partial Public Class Publish
                 Dim dg As DataGridView
                 dg = New DataGridView
                 dg.AutoGenerateColumns = True
+                dg.Visible = False
                 Me.Controls.Add(dg)
                 Dim bs As New BindingSource
                 bs.DataSource = dv

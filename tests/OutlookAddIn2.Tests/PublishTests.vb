@@ -37,6 +37,8 @@ Public Class PublishTests
         WhenShown(Of OutlookAddIn2.Publish)(
             Sub(f)
                 PickFile(f, "Oak")
+                ' The template list is loaded without a grid of its own showing on the form.
+                Assert.DoesNotContain(f.Controls.OfType(Of DataGridView)(), Function(g) g.Visible)
                 ' An attachment to publish needs a name before the pages go on.
                 SetRow(f, 0, 3, "")
                 Assert.False(f.btnAttachContinue.Enabled)
