@@ -67,9 +67,9 @@ Public Class ThisAddIn
         '-----------------------------------------------------------------------------------------------------
         Try
             Dim CSRibbon As CSSendEmail
-            ' The ribbon is looked up through the active inspector. When no ribbon is found,
-            ' nothing below runs and the send proceeds unchanged.
-            CSRibbon = Globals.Ribbons(Globals.ThisAddIn.Application.ActiveInspector).GetRibbon(Of CSSendEmail)()
+            ' The ribbon is looked up through the sent item's own inspector, whichever window is
+            ' active. When no ribbon is found, nothing below runs and the send proceeds unchanged.
+            CSRibbon = Globals.Ribbons(CType(Item.GetInspector, Outlook.Inspector)).GetRibbon(Of CSSendEmail)()
             If CSRibbon IsNot Nothing Then
                 ' Debug mode is selected by a WebsiteName of "debug". Each message box blocks the
                 ' send until it is dismissed.

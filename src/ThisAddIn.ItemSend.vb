@@ -35,11 +35,12 @@ Partial Public Class ThisAddIn
     ''' <summary>
     ''' Outlook raises ItemSend before the mail leaves, and setting Cancel to True stops the send.
     ''' The outer catch swallows everything, so any unexpected error lets the mail go out unchanged.
-    ''' When the compose window has no CSSendEmail ribbon, nothing is checked.
+    ''' The ribbon is that of the sent item's own window, whichever window is active. When that
+    ''' window has no CSSendEmail ribbon, nothing is checked.
     ''' </summary>
     Private Sub Application_ItemSend(Item As Object, ByRef Cancel As Boolean) Handles Application.ItemSend
         Try
-            Dim thisRibbonCollection = Globals.Ribbons(Globals.ThisAddIn.Application.ActiveInspector())
+            Dim thisRibbonCollection = Globals.Ribbons(CType(Item.GetInspector, Outlook.Inspector))
             Dim CSEmail As CSSendEmail = thisRibbonCollection.GetRibbon(Of CSSendEmail)
             If Not CSEmail Is Nothing Then
                 ' Debug mode is on when WebsiteName is "debug" in any case. Each MsgBox is modal

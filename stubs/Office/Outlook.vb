@@ -141,7 +141,18 @@ Namespace Microsoft.Office.Interop.Outlook
 
     ''' <summary>A mail window.</summary>
     Public Class Inspector
+        Private _item As Object
+
+        ''' <summary>The mail shown; the mail's GetInspector then returns this window.</summary>
         Public Property CurrentItem As Object
+            Get
+                Return _item
+            End Get
+            Set(value As Object)
+                _item = value
+                If TypeOf value Is MailItem Then DirectCast(value, MailItem).Inspector = Me
+            End Set
+        End Property
         Public Property Width As Integer = 900
         Public Property Height As Integer = 700
     End Class
@@ -382,10 +393,18 @@ Namespace Microsoft.Office.Interop.Outlook
         ''' <summary>Internet headers set through the PropertyAccessor.</summary>
         Public ReadOnly Headers As New Dictionary(Of String, String)
         Friend App As Application
+        Friend Inspector As Inspector
         Private _html As String = ""
 
         Public Sub New()
         End Sub
+
+        ''' <summary>The window that shows this mail, or a new one when none does (as Outlook makes one).</summary>
+        Public ReadOnly Property GetInspector As Inspector
+            Get
+                Return If(Inspector, New Inspector With {.CurrentItem = Me})
+            End Get
+        End Property
 
         ''' <summary>A mail of the host; Send raises app's ItemSend.</summary>
         Public Sub New(app As Application)

@@ -75,6 +75,8 @@ Public Class SendTests
         compose = OpenInspector(mail, "Microsoft.Outlook.Mail.Compose")
         compose.cb_MiveNix_TLS.Checked = True
         UseSite()
+        ' Another mail opened before the send leaves the check to the sent mail's own window.
+        OpenInspector(NewMail(), "Microsoft.Outlook.Mail.Read")
         Dim listed As String = Nothing
         WhenShown(Of OutlookAddIn2.TLSWarning)(Sub(f)
                                                     listed = f.EmailList
