@@ -16,7 +16,7 @@ Imports VB = Microsoft.VisualBasic
 ''' </summary>
 Public Class ThisAddIn
 
-    Public Sub New()
+    Shared Sub New()
     End Sub
 
 End Class
