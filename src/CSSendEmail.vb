@@ -744,7 +744,7 @@ Public Class CSSendEmail
                     For Each dRow In CS_SetupEmail.OutlookDataDS.Tables("Documents").Rows
                         If dRow("SelectDoc") = 1 Then
                             Dim sdoc As String
-                            sdoc = IO.Path.Combine(CS_SetupEmail.FileDirectory, dRow("LocalFile"))
+                            sdoc = IO.Path.Combine(CS_SetupEmail.FileDirectory, dRow("LocalFile").ToString)
                             If IO.File.Exists(sdoc) Then
                                 omsg.Attachments.Add(sdoc)
                                 If strDocs.Length > 0 Then

@@ -135,9 +135,8 @@ Public Class CS_SetupEmail
                     'add new LocalFile value to current row
                     drData("LocalFile") = sdocFilePath
                     OutlookDataDS.Tables("Documents").AcceptChanges()
+                    rtb_downloadstatus.Text &= " - downloaded"
                 End If
-
-                rtb_downloadstatus.Text &= " - downloaded"
 
 
             End If
@@ -234,6 +233,7 @@ Public Class CS_SetupEmail
         Catch ex As Exception
 
             DownloadDoc = ""
+            MsgBox("Error Downloading Document " & DocumentName & ": " & ex.Message)
 
         End Try
 

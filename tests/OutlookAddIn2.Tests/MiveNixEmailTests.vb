@@ -64,11 +64,26 @@ Public Class MiveNixEmailTests
         CheckDialogs()
         Assert.False(compose.cb_SendMiveNix.Checked)
 
+        ' A document that cannot be saved is reported, and the link goes on without it.
+        Dim blocked = Path.Combine(Mailbox, "blocked")
+        File.WriteAllText(blocked, "")
+        Settings().TempDir = blocked
+        Dim told = False
+        WhenShown(Of Form)(Sub(m)
+                               told = True
+                               m.Close()
+                           End Sub, Function(m) m.GetType().Name = "MessageBoxForm")
         WhenShown(Of OutlookAddIn2.SelectFile)(Sub(f) PickClosing(f, "Elm"))
-        WhenShown(Of OutlookAddIn2.CS_SetupEmail)(Sub(f) f.OK_Button.PerformClick(), Function(f) f.OutlookDataDS IsNot Nothing)
+        WhenShown(Of OutlookAddIn2.CS_SetupEmail)(Sub(f)
+                                                      f.OutlookDataDS.Tables("Documents").Rows(0)("SelectDoc") = 1
+                                                      f.OK_Button.PerformClick()
+                                                      Assert.DoesNotContain("downloaded", f.rtb_downloadstatus.Text)
+                                                  End Sub, Function(f) f.OutlookDataDS IsNot Nothing)
         compose.cb_SendMiveNix.PerformClick()
         CheckDialogs()
+        Assert.True(told)
         Assert.Equal("F-1002", compose.btnFile.Label)
+        Assert.Equal(0, mail.Attachments.Count)
         ' Checked again, the mail is set back as it was: the blind copy stays blind.
         Assert.Equal(CInt(OlMailRecipientType.olBCC), mail.Recipients(1).Type)
         Assert.Equal("102", compose.CSEmail_ClosingId)
