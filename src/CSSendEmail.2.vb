@@ -908,7 +908,31 @@ Public Class CSSendEmail
             Closing.Selected_Closing_id = iClosing_id
             Closing.Closing_id = iClosing_id
 
+            ' The mail goes back to its snapshot first, as on the checkbox path, so the earlier
+            ' link's template text, documents and parties are not added a second time.
             If Closing.ShowDialog = DialogResult.OK Then
+                Dim oItem As Microsoft.Office.Interop.Outlook.MailItem = TryCast(TryCast(e.Control.Context, Microsoft.Office.Interop.Outlook.Inspector)?.CurrentItem, Microsoft.Office.Interop.Outlook.MailItem)
+                If oItem IsNot Nothing Then
+                    CSEmail_AttachedDocs = ""
+                    oItem.Subject = OE_Subject
+                    oItem.HTMLBody = OE_Body
+                    For I As Integer = oItem.Attachments.Count To 1 Step -1
+                        Dim sName As String = oItem.Attachments(I).FileName
+                        If oItem.HTMLBody.ToLower().Contains("cid:" & sName.ToLower()) = False And Array.IndexOf(OE_Attachments.Split(";"c), sName) = -1 Then oItem.Attachments.Remove(I)
+                    Next
+                    While oItem.Recipients.Count() > 0
+                        oItem.Recipients.Remove(1)
+                    End While
+                    For Each R In OE_RecipTo.Split(";")
+                        If R.Length > 0 Then oItem.Recipients.Add(R)
+                    Next
+                    For Each R In OE_RecipCC.Split(";")
+                        If R.Length > 0 Then oItem.Recipients.Add(R).Type = Outlook.OlMailRecipientType.olCC
+                    Next
+                    For Each R In OE_RecipBCC.Split(";")
+                        If R.Length > 0 Then oItem.Recipients.Add(R).Type = Outlook.OlMailRecipientType.olBCC
+                    Next
+                End If
                 SetEmailSettings(Closing, e)
                 Me.cb_SendMiveNix.Checked = True
             End If

@@ -1183,9 +1183,34 @@ Public Class CSSendEmail
                 .Closing_id = iClosingID
 
             End With
-            ' Unlike the checkbox path, this path does not restore the mail to its snapshot before
-            ' SetEmailSettings runs again.
+            ' As on the checkbox path, the mail is put back to its snapshot before SetEmailSettings
+            ' runs again, so the earlier link's template text, documents and parties are not added
+            ' a second time. A cancelled form leaves the mail as it is.
             If frmSetupEmail.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                If TypeOf e.Control.Context Is Outlook.Inspector AndAlso TypeOf CType(e.Control.Context, Outlook.Inspector).CurrentItem Is Outlook.MailItem Then
+                    Dim omsg As Outlook.MailItem = CType(e.Control.Context, Outlook.Inspector).CurrentItem
+                    Me.CSEmail_AttachedDocs = ""
+                    omsg.Subject = Me.OE_Subject
+                    omsg.HTMLBody = Me.OE_Body
+                    For iAttach = omsg.Attachments.Count To 1 Step -1
+                        Dim sName As String = omsg.Attachments(iAttach).FileName
+                        If Not omsg.HTMLBody.ToLower.Contains("cid:" & sName.ToLower) And Array.IndexOf(Me.OE_Attachments.Split(";"c), sName) < 0 Then
+                            omsg.Attachments.Remove(iAttach)
+                        End If
+                    Next
+                    While omsg.Recipients.Count > 0
+                        omsg.Recipients.Remove(1)
+                    End While
+                    For Each nemail In Me.OE_RecipTo.Split(";")
+                        If nemail.Length > 0 Then omsg.Recipients.Add(nemail)
+                    Next
+                    For Each nemail In Me.OE_RecipCC.Split(";")
+                        If nemail.Length > 0 Then omsg.Recipients.Add(nemail).Type = Outlook.OlMailRecipientType.olCC
+                    Next
+                    For Each nemail In Me.OE_RecipBCC.Split(";")
+                        If nemail.Length > 0 Then omsg.Recipients.Add(nemail).Type = Outlook.OlMailRecipientType.olBCC
+                    Next
+                End If
                 Me.SetEmailSettings(frmSetupEmail, e)
 
                 Me.cb_SendMiveNix.Checked = True

@@ -527,7 +527,9 @@ Public Class CS_SetupEmail
     End Function
 
 
-    Private Sub DG_Attachements_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DG_Attachements.CellContentDoubleClick
+    ' Not joined to the grid: CellDoubleClick also fires for a double-click on the content, and a
+    ' second toggle would undo the first.
+    Private Sub DG_Attachements_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
         Try
             Dim Row As Integer = e.RowIndex
 

@@ -9,6 +9,22 @@ Public Class MiveNixEmailTests
         Settings().TempDir = Path.Combine(Mailbox, "temp")
     End Sub
 
+    ''' <summary>Closing Update with the Purchase Contract ticked by a double-click on its name, then OK.</summary>
+    Private Shared Sub ChooseTemplateAndContract(f As OutlookAddIn2.CS_SetupEmail)
+        f.cb_EmailTemplates.SelectedIndex = f.cb_EmailTemplates.FindStringExact("Closing Update")
+        Dim row = f.DG_Attachements.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("DocumentName").Value.ToString() = "Purchase Contract").Index
+        ' On the name, a double-click raises both events, as on Windows.
+        For Each name In {"OnCellContentDoubleClick", "OnCellDoubleClick"}
+            GetType(DataGridView).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DG_Attachements, {New DataGridViewCellEventArgs(1, row)})
+        Next
+        WhenShown(Of OutlookAddIn2.EmailTemplateMissingFill)(
+            Sub(m)
+                m.DG_MissingFields.Rows(0).Cells("Value").Value = "WR-12345"
+                m.OK_Button.PerformClick()
+            End Sub)
+        f.OK_Button.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub A_linked_mail_gets_the_template_parties_and_document_and_its_send_is_logged()
         Prepare()
@@ -20,26 +36,23 @@ Public Class MiveNixEmailTests
                 ' The closing picked again from the label brings its own templates and documents.
                 WhenShown(Of OutlookAddIn2.SelectFile)(Sub(s) PickClosing(s, "Oak"))
                 Raise(f.lblSelectedFile, "OnClick")
-                Assert.Contains("Purchase Contract", f.DG_Attachements.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("DocumentName").Value.ToString()))
-                f.cb_EmailTemplates.SelectedIndex = f.cb_EmailTemplates.FindStringExact("Closing Update")
-                f.OutlookDataDS.Tables("Documents").Select("DocumentName = 'Purchase Contract'")(0)("SelectDoc") = 1
-                f.OK_Button.PerformClick()
+                ChooseTemplateAndContract(f)
             End Sub, Function(f) f.OutlookDataDS IsNot Nothing)
-        WhenShown(Of OutlookAddIn2.EmailTemplateMissingFill)(
-            Sub(f)
-                f.DG_MissingFields.Rows(0).Cells("Value").Value = "WR-12345"
-                f.OK_Button.PerformClick()
-            End Sub)
 
         compose.cb_SendMiveNix.PerformClick()
         CheckDialogs()
+        ' Linked again from the file button with the same choices, the mail holds them once.
+        WhenShown(Of OutlookAddIn2.CS_SetupEmail)(AddressOf ChooseTemplateAndContract, Function(f) f.OutlookDataDS IsNot Nothing)
+        compose.btnFile.PerformClick()
+        CheckDialogs()
+        Assert.Equal(1, Text.RegularExpressions.Regex.Matches(mail.HTMLBody, "Dear Alice Walker,").Count)
+        Assert.Single(mail.Attachments.Cast(Of Attachment), Function(a) a.FileName = "Purchase Contract.txt")
 
         Assert.Equal("Closing update for F-1001 - 12 Oak St", mail.Subject)
         Assert.Contains("Dear Alice Walker,", mail.HTMLBody)
         Assert.Contains("Wire reference: WR-12345", mail.HTMLBody)
         Assert.Equal("alice.walker@home.example", mail.Recipients.Cast(Of Recipient).Single(Function(r) r.Type = OlMailRecipientType.olTo).Address)
         Assert.Equal("carol.lee@bank.example", mail.Recipients.Cast(Of Recipient).Single(Function(r) r.Type = OlMailRecipientType.olCC).Address)
-        Assert.Contains("Purchase Contract.txt", mail.Attachments.Cast(Of Attachment).Select(Function(a) a.FileName))
         Assert.Equal("F-1001", compose.btnFile.Label)
         Assert.True(compose.cb_MiveNix_TLS.Checked)
 
