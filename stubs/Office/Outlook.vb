@@ -399,17 +399,17 @@ Namespace Microsoft.Office.Interop.Outlook
         Public Sub New()
         End Sub
 
+        ''' <summary>A mail of the host; Send raises app's ItemSend.</summary>
+        Public Sub New(app As Application)
+            Me.App = app
+        End Sub
+
         ''' <summary>The window that shows this mail, or a new one when none does (as Outlook makes one).</summary>
         Public ReadOnly Property GetInspector As Inspector
             Get
                 Return If(Inspector, New Inspector With {.CurrentItem = Me})
             End Get
         End Property
-
-        ''' <summary>A mail of the host; Send raises app's ItemSend.</summary>
-        Public Sub New(app As Application)
-            Me.App = app
-        End Sub
 
         Public Property HTMLBody As String
             Get
